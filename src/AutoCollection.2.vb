@@ -10,8 +10,6 @@ Partial Public Class AutoCollection
     ' 機能 : 得た情報のスコアボード準備
 
     ' (1) 今日の試合一覧データをとるためのサイト
-    Const HomeUrl As String = _
-        "http://sports.espn.go.com/mlb/scoreboard?date=20080402"
 
     ' 該当する試合の一覧を取りだす
     Private Sub AutoCollection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

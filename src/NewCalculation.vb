@@ -41,7 +41,7 @@ Partial Public Class NewCalculation
     ''' Runs on opening. RadioColect must come first, because the weight reset and the clear button
     ''' both index into the Radio array it fills.
     ''' </summary>
-    Private Sub NewCalculation_Load(sender As Object, e As EventArgs)
+    Private Sub NewCalculation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         RadioColect()
 

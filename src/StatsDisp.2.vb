@@ -3,8 +3,6 @@ Imports System.Data.SqlClient
 Partial Public Class StatsDisp
     Inherits System.Windows.Forms.Form
 
-    Dim Team()() As String          '選手一覧の球団名
-    Dim TeamID()() As Integer       '選手一覧の球団ID
 
     Private Sub StatsDisp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Kept disabled until the lists and grid are filled, then re-enabled below.

@@ -3,8 +3,6 @@ Option Explicit On
 Partial Public Class StatsDisp
     Inherits System.Windows.Forms.Form
 
-    Dim Team()() As String      '選手チーム
-    Dim TeamID()() As Integer   '選手チームID
 
 
     '打者チームを抽出

@@ -4,7 +4,6 @@ Imports Microsoft.Office.Interop.Excel
 Partial Public Class StatsDisp
     Inherits System.Windows.Forms.Form
 
-    Private Team()() As String
 
     ''' <summary>
     ''' Counts games per team from paired arrays of the two sides of each game. Max is the last

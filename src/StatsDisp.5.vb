@@ -9,7 +9,6 @@ Partial Public Class StatsDisp
     ''' <summary>
     ''' Team(n)(0) is the team key used for filtering, the threshold and the short name.
     ''' </summary>
-    Dim Team()() As String
 
 
     '打者データ Table21

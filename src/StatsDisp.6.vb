@@ -3,8 +3,6 @@ Option Explicit On
 
 Partial Public Class StatsDisp
     Inherits System.Windows.Forms.Form
-    Dim Team()() As String
-    Dim TeamID()() As Integer
 
     ''' <summary>
     ''' Loads per-player totals from the master table and the ten results tables, then passes the

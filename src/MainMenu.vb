@@ -1,0 +1,53 @@
+Public Class MainMenu
+
+    Private Sub MainMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ENGINE = My.Settings.DBSource
+        If My.Settings.NowDB <> "" Then
+            CONNECT = My.Settings.NowDB
+        End If
+        Call UserLicence()
+
+        '試用期間終了
+        If gLicenceOK = "NG" And gTestPeriod = "NG" Then
+            Label2.Text = "試用期間は終了しました"
+            For Each ctl As Control In Me.Controls
+                If TypeOf ctl Is Button Then ctl.Enabled = False
+            Next
+            DBSet_b.Enabled = True
+            ReadMe_b.Enabled = True
+            Close_b.Enabled = True
+        End If
+
+    End Sub
+
+    Private Sub Stadium_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stadium_b.Click
+        Dim frm As New StadiumEdit
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    Private Sub DBSet_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DBSet_b.Click
+        Dim frm As New DBSetting
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    Private Sub ReadMe_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadMe_b.Click
+        Dim frm As New ReadMeShow
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    Private Sub Label1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.Click
+        Dim frm As New ShowHelp
+        frm.WORK = "MENU"
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    Private Sub Close_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Close_b.Click
+        Me.Close()
+    End Sub
+
+End Class
