@@ -194,7 +194,7 @@ Public Class DBSetting
 
 
         nowDir = MyDir
-        nowDir = Mid(nowDir, 1, InStr(nowDir, "/"))
+        nowDir = Mid(nowDir, 1, InStr(nowDir, "/Config/"))
 
         ChDir(nowDir)
 

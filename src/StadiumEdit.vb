@@ -218,7 +218,7 @@ Public Class StadiumEdit
         idx = e.RowIndex
         ' Rows already marked for insert or delete keep that mark, so edits never turn them back
         ' into updates. A loaded row's empty flag counts as none of these values and becomes 1.
-        If Me.DataGridView1(6, idx).Value <> 2 And Me.DataGridView1(6, idx).Value <> -1 And Me.DataGridView1(6, idx).Value <> -2 Then
+        If Me.DataGridView1(6, idx).Value <> 2 And Me.DataGridView1(6, idx).Value <> -1 And Me.DataGridView1(6, idx).Value <> -2 And Me.DataGridView1(6, idx).Value <> 1 Then
 
             Me.DataGridView1(6, idx).Value = 1
         End If
