@@ -21,6 +21,16 @@ Public Class MainMenu
 
     End Sub
 
+    Private Sub Input_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Input_b.Click
+        InputData.ShowDialog(Me)
+        InputData.Dispose()
+    End Sub
+
+    Private Sub GameEdit_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GameEdit_b.Click
+        GameDataEdit.ShowDialog(Me)
+        GameDataEdit.Dispose()
+    End Sub
+
     Private Sub Stadium_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stadium_b.Click
         Dim frm As New StadiumEdit
         frm.ShowDialog(Me)
