@@ -26,6 +26,12 @@ Public Class MainMenu
         InputData.Dispose()
     End Sub
 
+    Private Sub Auto_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Auto_b.Click
+        Dim frm As New AutoCollection
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
     Private Sub GameEdit_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GameEdit_b.Click
         GameDataEdit.ShowDialog(Me)
         GameDataEdit.Dispose()
