@@ -21,6 +21,11 @@ Public Class MainMenu
 
     End Sub
 
+    Private Sub Players_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Players_b.Click
+        My.Forms.PlayersMaster.ShowDialog(Me)
+        My.Forms.PlayersMaster.Dispose()
+    End Sub
+
     Private Sub Stadium_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stadium_b.Click
         Dim frm As New StadiumEdit
         frm.ShowDialog(Me)

@@ -13,54 +13,54 @@ Partial Public Class NewCalculation
     ''' Radio and Weight are parallel arrays: Weight(i) is the multiplier SetItemText writes for
     ''' Radio(i).
     ''' </summary>
-    Private Radio() As RadioButton
-    Private Weight() As Decimal
-    Private alTeam() As String
-    Private nlTeam() As String
-    Private alTeamID() As String
-    Private nlTeamID() As String
+    Private Radio(MaxRadio) As RadioButton
+    Private Weight(MaxRadio) As Decimal
+    Private alTeam(15) As String
+    Private nlTeam(15) As String
+    Private alTeamID(15) As String
+    Private nlTeamID(15) As String
 
     ' 成績集計マスタ
-    Dim Player() As String
+    Dim Player(2000) As String
     Dim MaxID As Integer
-    Dim Team() As String
-    Dim Dasuu() As Integer                      ' 打数
-    Dim Gida() As Integer
-    Dim Gihi() As Integer
-    Dim Tokuten() As Integer           ' 得点
-    Dim RBI() As Integer                         ' 打点
-    Dim Hits() As Integer                    ' ヒット
-    Dim Niruida() As Integer                 ' 2塁打
-    Dim Sanruida() As Integer               ' 3塁打
-    Dim Honruida() As Integer                ' ホームラン
-    Dim Sansin() As Integer
-    Dim Tourui() As Integer                    ' 盗塁
-    Dim TouruiSi() As Integer                   ' 盗塁死
-    Dim Sikyuu() As Integer                    ' 四球
-    Dim GameSu() As Integer                    ' ゲーム数
+    Dim Team(2000) As String
+    Dim Dasuu(2000) As Integer                      ' 打数
+    Dim Gida(2000) As Integer
+    Dim Gihi(2000) As Integer
+    Dim Tokuten(2000) As Integer           ' 得点
+    Dim RBI(2000) As Integer                         ' 打点
+    Dim Hits(2000) As Integer                    ' ヒット
+    Dim Niruida(2000) As Integer                 ' 2塁打
+    Dim Sanruida(2000) As Integer               ' 3塁打
+    Dim Honruida(2000) As Integer                ' ホームラン
+    Dim Sansin(2000) As Integer
+    Dim Tourui(2000) As Integer                    ' 盗塁
+    Dim TouruiSi(2000) As Integer                   ' 盗塁死
+    Dim Sikyuu(2000) As Integer                    ' 四球
+    Dim GameSu(2000) As Integer                    ' ゲーム数
 
     ' 打撃傾向集計
-    Dim Grounded() As Integer                 ' ゴロ（GB）
-    Dim Flied() As Integer
-    Dim DoubleP() As Integer          '併殺打
-    Dim HitByP() As Integer             '死球
-    Dim Keien() As Integer            '敬遠
-    Dim SWI() As Integer
-    Dim LOK() As Integer
-    Dim LOB() As Integer
-    Dim INF() As Integer
+    Dim Grounded(2000) As Integer                 ' ゴロ（GB）
+    Dim Flied(2000) As Integer
+    Dim DoubleP(2000) As Integer          '併殺打
+    Dim HitByP(2000) As Integer             '死球
+    Dim Keien(2000) As Integer            '敬遠
+    Dim SWI(2000) As Integer
+    Dim LOK(2000) As Integer
+    Dim LOB(2000) As Integer
+    Dim INF(2000) As Integer
 
     'ゴロ・集計
-    Dim GK1() As Integer
-    Dim GK2() As Integer
-    Dim GK3() As Integer
-    Dim GKS() As Integer
-    Dim GKC() As Integer
-    Dim GKP() As Integer
+    Dim GK1(2000) As Integer
+    Dim GK2(2000) As Integer
+    Dim GK3(2000) As Integer
+    Dim GKS(2000) As Integer
+    Dim GKC(2000) As Integer
+    Dim GKP(2000) As Integer
     'フライ・集計
-    Dim FKR() As Integer          'ライト
-    Dim FKC() As Integer          'センターフライ
-    Dim FKL() As Integer          'レフト
+    Dim FKR(2000) As Integer          'ライト
+    Dim FKC(2000) As Integer          'センターフライ
+    Dim FKL(2000) As Integer          'レフト
 
     Friend DataWeight As Decimal
 

@@ -7,7 +7,7 @@ Partial Public Class NewCalculation
     Friend WithEvents Ope2_cmb As System.Windows.Forms.ComboBox
     Friend WithEvents Ope1_cmb As System.Windows.Forms.ComboBox
 
-    Dim Calc(), CalcA(), CalcB(), CalcC(), CalcD() As Decimal
+    Dim Calc(), CalcA(2000), CalcB(2000), CalcC(2000), CalcD(2000) As Decimal
     Dim iAa(), iAs(), iBa(), iBs(), iCa(), iCs(), iDa(), iDs() As String
     Dim maxAa, maxAs, maxBa, maxBs, maxCa, maxCs, maxDa, maxDs As Integer
 

@@ -9,8 +9,8 @@ Partial Public Class NewCalculation
 #Region "変数"
 
 
-    Dim alGameCount() As Integer
-    Dim nlGameCount() As Integer
+    Dim alGameCount(15) As Integer
+    Dim nlGameCount(15) As Integer
 
 
     '選手
