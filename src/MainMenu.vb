@@ -21,6 +21,12 @@ Public Class MainMenu
 
     End Sub
 
+    Private Sub Calc_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calc_b.Click
+        Dim frm As New NewCalculation
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
     Private Sub Players_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Players_b.Click
         My.Forms.PlayersMaster.ShowDialog(Me)
         My.Forms.PlayersMaster.Dispose()
