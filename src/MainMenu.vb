@@ -32,9 +32,20 @@ Public Class MainMenu
         frm.Dispose()
     End Sub
 
+    Private Sub Calc_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calc_b.Click
+        Dim frm As New NewCalculation
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
     Private Sub GameEdit_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GameEdit_b.Click
         GameDataEdit.ShowDialog(Me)
         GameDataEdit.Dispose()
+    End Sub
+
+    Private Sub Players_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Players_b.Click
+        My.Forms.PlayersMaster.ShowDialog(Me)
+        My.Forms.PlayersMaster.Dispose()
     End Sub
 
     Private Sub Stadium_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stadium_b.Click
