@@ -21,6 +21,33 @@ Public Class MainMenu
 
     End Sub
 
+    Private Sub Input_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Input_b.Click
+        InputData.ShowDialog(Me)
+        InputData.Dispose()
+    End Sub
+
+    Private Sub Auto_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Auto_b.Click
+        Dim frm As New AutoCollection
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    Private Sub Calc_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Calc_b.Click
+        Dim frm As New NewCalculation
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    Private Sub GameEdit_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GameEdit_b.Click
+        GameDataEdit.ShowDialog(Me)
+        GameDataEdit.Dispose()
+    End Sub
+
+    Private Sub Players_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Players_b.Click
+        My.Forms.PlayersMaster.ShowDialog(Me)
+        My.Forms.PlayersMaster.Dispose()
+    End Sub
+
     Private Sub Stadium_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stadium_b.Click
         Dim frm As New StadiumEdit
         frm.ShowDialog(Me)
