@@ -257,9 +257,7 @@ Public Class AutoTeamEdit
         '
         'DBに接続してデータの取得を行う
         '
-        Con = New SqlConnection("Data Source=.\SQLEXPRESS;AttachDbFilename=" & _
-                                "C:\Program Files\Microsoft SQL Server\MSSQL.1\" & _
-                                "MSSQL\Data\MLBData.mdf;Integrated Security=True;User Instance=True")
+        Con = New SqlConnection(gConnection)
         sqlstr = "SELECT TeamName,MasterDB,LineupDB FROM 球団マスタ"
         Cms = New SqlCommand(sqlstr, Con)
         Con.Open()
@@ -302,9 +300,7 @@ Public Class AutoTeamEdit
         End If
         ' The table name is concatenated because SQL identifiers cannot be passed as parameters.
         sqlstr = "DELETE  FROM " & MasterDB
-        strconection = "Data Source=.\SQLEXPRESS;AttachDbFilename=" & _
-                       "C:\Program Files\Microsoft SQL Server\MSSQL.1\" & _
-                       "MSSQL\Data\MLBData.mdf;Integrated Security=True;User Instance=True"
+        strconection = gConnection
         ConCreat = New SqlConnection(strconection)
         CmsCreat = New SqlCommand(sqlstr, ConCreat)
         ConCreat.Open()
@@ -361,9 +357,7 @@ Public Class AutoTeamEdit
         '-----------------------------------------------------------------------
         Dim val2 As String = ""
         '
-        Dim Con As New SqlConnection("Data Source=.\SQLEXPRESS;AttachDbFilename=" & _
-                                     "C:\Program Files\Microsoft SQL Server\MSSQL.1\" & _
-                                     "MSSQL\Data\MLBData.mdf;Integrated Security=True;User Instance=True")
+        Dim Con As New SqlConnection(gConnection)
         sqlstr = "SELECT * FROM sysobjects "
         sqlstr = sqlstr & "WHERE "
         sqlstr = sqlstr & "ID = object_id(@val)"
@@ -409,9 +403,7 @@ Public Class AutoTeamEdit
 
         Try
             '　　　　DB作成用接続文字
-            strConnection = "Data Source=.\SQLEXPRESS;AttachDbFilename=" & _
-                                              "C:\Program Files\Microsoft SQL Server\MSSQL.1\" & _
-                                              "MSSQL\Data\MLBData.mdf;Integrated Security=True;User Instance=True"
+            strConnection = gConnection
             Con = New SqlConnection(strConnection)
             '
             'テーブルを作成する構文をつくる
