@@ -69,6 +69,7 @@ Partial Class DejaInputCheck
         Me.MaskedTextBox1.Location = New System.Drawing.Point(40, 3)
         Me.MaskedTextBox1.Mask = "0000/00/00"
         Me.MaskedTextBox1.Name = "MaskedTextBox1"
+        Me.MaskedTextBox1.PromptChar = Global.Microsoft.VisualBasic.ChrW(32)
         Me.MaskedTextBox1.Size = New System.Drawing.Size(67, 19)
         Me.MaskedTextBox1.TabIndex = 4
         Me.MaskedTextBox1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center

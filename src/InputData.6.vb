@@ -74,14 +74,14 @@ Partial Public Class InputData
 			Exit Sub
 		End If
 
-		Select Case CInt(SakiPR_cmb.Text)
-			Case CInt("１塁")   '一塁ランナーの場合
+		Select Case AtoPR_cmb.Text
+			Case "１塁"   '一塁ランナーの場合
 				'走者が確認でランナーが必ず一塁にいた場合、処理終了
 				If RadioButton1.Checked = False Then Exit Sub
-			Case CInt("２塁")   '二塁ランナーの場合
+			Case "２塁"   '二塁ランナーの場合
 				'走者が確認でランナーが必ず二塁にいた場合、処理終了
 				If RadioButton2.Checked = False Then Exit Sub
-			Case CInt("３塁")   '三塁ランナーの場合
+			Case "３塁"   '三塁ランナーの場合
 				'走者が確認でランナーが必ず三塁にいた場合、処理終了
 				If RadioButton3.Checked = False Then Exit Sub
 		End Select

@@ -455,7 +455,7 @@ Partial Public Class InputData
         Dim MaxGameID As Long
 
         ' Index of the last row saved. The loop runs from 0 to this value inclusive.
-        MaxGameID = DataGridView1.Rows.Count - 2
+        MaxGameID = DataGridView1.Rows.Count - 1
 
         ' Fixes the picker's text format before its Text is sent as the date.
         DateTimePicker1.Format = DateTimePickerFormat.Custom

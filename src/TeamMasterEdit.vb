@@ -244,7 +244,7 @@ Public Class TeamMasterEdit
         CurX = DataGridView1.CurrentRow.Index
 
         ' A row already marked 2 must stay an insert.
-        If DataGridView1(6, CurX).Value <> 2 Then
+        If DataGridView1(6, CurX).Value = 0 Then
             DataGridView1(6, CurX).Value = 1
         End If
 
