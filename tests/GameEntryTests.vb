@@ -268,4 +268,96 @@ Public Class GameEntryTests
                     Assert.Equal("", TestDb.Scalar("SELECT 方向 FROM 試合結果 WHERE ＩＤ = 102"))
                 End Sub)
     End Sub
+    <Fact>
+    Public Sub Lineup_CancelLeavesTheLineupAsItWas()
+        Gui.Run(Sub()
+                    Dim f = NewGame()
+                    Gui.OnShown(Of LineupSet)(Sub(d)
+                                                  Assert.Equal("Red1", d.Player1.Text)     'opens with the stored lineup
+                                                  Assert.Equal("捕手", d.Defs1.Text)
+                                                  d.Player1.Text = "RedPH"
+                                                  Gui.Click(d, "Button2_Click")
+                                              End Sub)
+                    Gui.Click(f, "Label3_Click")
+                    Assert.Equal("Red1", f.SakiLine_cmb.Items(0))
+                    Assert.Equal("Red1", f.Batter.Text)
+                    Dim ldb = TestDb.Scalar("SELECT LineupDB FROM 球団マスタ WHERE TeamName = @p0", f.SakiBat_cmb.Text)
+                    Assert.Equal("Red1", TestDb.Scalar("SELECT Player FROM [" & ldb & "] WHERE BatNo = 1"))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Roster_DuplicateOrBlankRowsAreRefused()
+        Gui.Run(Sub()
+                    TestDb.Fresh()
+                    Dim f = Entry()
+                    f.Show()
+                    Gui.OnShown(Of LineupSet)(Sub(d) Gui.Click(d, "Button2_Click"))
+                    f.SakiBat_cmb.SelectedIndex = 0
+                    Dim m = MyProject.Forms.TeamMasterEdit
+                    Gui.Click(m, "LineAdd_Click")
+                    For k = 0 To 1
+                        m.DataGridView1(0, k).Value = k + 1
+                        m.DataGridView1(1, k).Value = "Same Name"
+                        m.DataGridView1(2, k).Value = "捕手"
+                        m.DataGridView1(3, k).Value = "右打ち"
+                        m.DataGridView1(4, k).Value = "右投げ"
+                    Next
+                    Gui.Click(m, "Registr_Click")
+                    m.DataGridView1(4, 1).Value = ""
+                    Gui.Click(m, "Registr_Click")
+                    Assert.Equal({"重複するデータがあります。", "未入力のセルがあります。"}, Gui.Messages)
+                    Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM 選手マスタ")))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Roster_SavedByAutoTeamEditOpensInTeamMasterEdit()
+        Gui.Run(Sub()
+                    TestDb.Fresh()
+                    Dim a = MyProject.Forms.AutoTeamEdit
+                    a.Show()
+                    'the page read (issue Web) leaves the page title and the grid filled
+                    GetType(AutoTeamEdit).GetField("Title", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(a, "Baltimore Orioles Roster")
+                    a.DataGridView1.Rows.Add(12, "Orange Arm", "先発", "右打ち", "左投げ")
+                    a.DataGridView1.Rows.Add(5, "Orange Bat", "遊撃手", "両打ち", "右投げ")
+                    Gui.Click(a, "Button2_Click")
+                    Dim mdb = CStr(TestDb.Scalar("SELECT MasterDB FROM 球団マスタ WHERE TeamName = 'Baltimore Orioles'"))
+                    Dim m As New TeamMasterEdit With {.MasterFN = mdb}
+                    m.Show()
+                    Assert.Equal({"12", "Orange Arm", "先発", "右打ち", "左投げ"}, Enumerable.Range(0, 5).Select(Function(c) Cell(m.DataGridView1, c, 0)))
+                    Assert.Equal(False, m.DataGridView1(9, 0).Value)
+                    Assert.Equal("2", m.登録数.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Play_MissingOrMismatchedInputRecordsNothing()
+        Gui.Run(Sub()
+                    Dim f = NewGame()
+                    Play(f, "ゴロ", "")
+                    Play(f, "四球", "アウト", "")
+                    Play(f, "犠打", "安打")
+                    Assert.Equal(0, f.DataGridView1.Rows.Count)
+                    Assert.Contains("未入力があります。", Gui.Messages)
+                    Assert.Equal("Red1", f.Batter.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Runs_BasesLoadedWalkAndSacrificeFlyScoreWithRbi()
+        Gui.Run(Sub()
+                    Dim f = NewGame()
+                    Dim g = f.DataGridView1
+                    For k = 1 To 4
+                        Play(f, "四球", "出塁", "")                       'Red1-Red4 walk: Red1 forced home
+                    Next
+                    Play(f, "犠飛", "アウト", "右翼")                     'Red5 sacrifice fly: Red2 scores
+                    Assert.Equal("2", f.sakiTen.Text)
+                    Assert.Equal({"1", "1", "0"}, {Cell(g, 11, 0), Cell(g, 11, 1), Cell(g, 11, 2)})
+                    Assert.Equal({"0", "1", "1"}, {Cell(g, 10, 2), Cell(g, 10, 3), Cell(g, 10, 4)})
+                    Assert.Equal({"", "Red4", "Red3"}, {f.Firstman_l.Text, f.Secondman_l.Text, f.Thirdman_l.Text})
+                    Assert.Equal("1", f.OutCount.Text)
+                End Sub)
+    End Sub
 End Class
