@@ -538,7 +538,7 @@ Partial Public Class AutoCollection
                         If InStr(atoName, sakiLine(dajunNo, j)) <> 0 Then
                             abatter = sakiLine(dajunNo, j)
                             defs = sakiDefs(dajunNo, j)
-                            Exit For
+                            Return abatter
                         End If
                     End If
                 Next
@@ -550,7 +550,7 @@ Partial Public Class AutoCollection
                     If InStr(atoName, atoLine(dajunNo, j)) <> 0 Then
                         abatter = atoLine(dajunNo, j)
                         defs = atoDefs(dajunNo, j)
-                        Exit For
+                        Return abatter
                     End If
                 Next
             Next
