@@ -244,4 +244,29 @@ Public Class WebTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub WebSearcherHandsTheBoxScoreLineupsToPlayersMaster()
+        Dim pages = GamePages()
+        pages.Add("/mlb/boxscore?gameId=3", BoxScore({"A Arnold 2B", "B Brown SS", "a-Z Zane PH"}, "", {"J Jett CF", "K King SS"}, "", {"S Stone", "C Pitts"}))
+        Dim site = Serve(pages)
+        Try
+            Gui.Run(Sub()
+                        Dim w As New WebSearcher
+                        w.Show()
+                        WaitPage(w.WebBrowser1)
+                        ' the user goes from the scoreboard to a box score
+                        w.WebBrowser1.Navigate("http://sports.espn.go.com/mlb/boxscore?gameId=3")
+                        WaitPage(w.WebBrowser1)
+                        Gui.Click(w, "Button1_Click")
+                        Dim pm = MLBDataEdit.My.MyProject.Forms.PlayersMaster
+                        Assert.Equal({"A Arnold", "B Brown", "Z Zane"}, {pm.sakiLine(0, 0), pm.sakiLine(1, 0), pm.sakiLine(1, 1)})
+                        Assert.Equal(1, pm.sakiBatIndex(1))
+                        Assert.Equal({"J Jett", "K King"}, {pm.atoLine(0, 0), pm.atoLine(1, 0)})
+                        Assert.Equal(6, pm.GetNumber)
+                    End Sub)
+        Finally
+            site.Stop()
+        End Try
+    End Sub
+
 End Class
