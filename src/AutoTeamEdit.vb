@@ -420,6 +420,7 @@ Public Class AutoTeamEdit
                                      "[Position] [varchar](30) NULL," & _
                                      "[Batting] [varchar](10) NULL," & _
                                      "[Throw] [varchar](50) NULL," & _
+                                     "[移籍] [int] NULL," & _
                                      " CONSTRAINT [PK_" & MasterName & "] PRIMARY KEY CLUSTERED (" & _
                                      "[Name]Asc) WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF," & _
                                      "ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY]" & _
