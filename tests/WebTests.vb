@@ -9,7 +9,7 @@ Imports System.Threading
 Public Class WebTests
 
     ''' <summary>Waits (pumping messages) until the browser has loaded its page.</summary>
-    Private Shared Sub WaitPage(ByVal b As Object)
+    Friend Shared Sub WaitPage(ByVal b As Object)
         Dim limit = Date.Now.AddSeconds(20)
         Do Until b.ReadyState = WebBrowserReadyState.Complete OrElse Date.Now > limit
             Application.DoEvents()
@@ -19,7 +19,7 @@ Public Class WebTests
     End Sub
 
     ''' <summary>Serves the given pages (by path and query) from 127.0.0.1 and points the site at them.</summary>
-    Private Shared Function Serve(ByVal pages As Dictionary(Of String, String)) As HttpListener
+    Friend Shared Function Serve(ByVal pages As Dictionary(Of String, String)) As HttpListener
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port = CType(probe.LocalEndpoint, IPEndPoint).Port
