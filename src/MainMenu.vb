@@ -21,6 +21,12 @@ Public Class MainMenu
 
     End Sub
 
+    Private Sub Stats_b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Stats_b.Click
+        Dim frm As New StatsDisp
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
     Private Sub Stadium_b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Stadium_b.Click
         Dim frm As New StadiumEdit
         frm.ShowDialog(Me)

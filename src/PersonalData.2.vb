@@ -422,4 +422,124 @@ Err_Exit:
             Label70.Text = "注"
         End If
     End Sub
+
+    Private Sub PersonalData_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+
+        Dim alCnt, nlCnt As Integer
+
+        TurgetName_t.Text = TurgetName
+
+        '球団マスタ
+        Dim cn As New SqlConnection(gConnection)
+        Dim cmd As New SqlCommand("SELECT TeamName,League,TeamID FROM 球団マスタ", cn)
+        cn.Open()
+        Dim dr As SqlDataReader = cmd.ExecuteReader()
+        While dr.Read()
+            If dr(1) = "AL" Then
+                alTeam(alCnt) = dr(0)
+                alTeamID(alCnt) = dr(2)
+                alCnt += 1
+            Else
+                nlTeam(nlCnt) = dr(0)
+                nlTeamID(nlCnt) = dr(2)
+                nlCnt += 1
+            End If
+        End While
+        dr.Close()
+        cn.Close()
+
+        DataLoad()
+        Data2Load()
+        DispDataSet()
+        Tokutenken()
+        TenGamesLog()
+
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
+        TenGamesLog()
+    End Sub
+
+    Private Sub Button10_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button10.Click
+        TenGamesLog2()
+    End Sub
+
+    Private Sub Button11_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button11.Click
+        TenGamesLog3()
+    End Sub
+
+    Private Sub Button13_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button13.Click
+        TenGamesLog4()
+    End Sub
+
+    Private Sub Button14_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button14.Click
+        TenGamesLog5()
+    End Sub
+
+    Private Sub Label86_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label86.Click
+        Dim SHFRM As New ShowHelp()
+        SHFRM.WORK = "PERSON"
+        SHFRM.ShowDialog(Me)
+        SHFRM.Dispose()
+    End Sub
+
+    'ヒットの打球方向グラフ
+    Private Sub Button17_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button17.Click
+        Dim frm As New DispEnGraph
+        frm.WORK = "HIT"
+        frm.Turget = TurgetName
+        frm.EnData = New Decimal() {RHit, RCHit, CHit, LCHit, LHit, INF}
+        frm.EndataTitle = New String() {"右翼", "右中間", "中堅", "左中間", "左翼", "内野"}
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    'アウトの内訳グラフ
+    Private Sub Button16_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button16.Click
+        Dim frm As New DispEnGraph
+        frm.WORK = "OUT"
+        frm.Turget = TurgetName
+        frm.EnData = New Decimal() {GK1 + GK2 + GKS + GK3 + GKC + GKP, FKR + FKC + FKL, PK1 + PK2 + PKS + PK3 + PKC + PKP, SWI + LOK}
+        frm.EndataTitle = New String() {"ゴロ", "フライ", "ポップ", "三振"}
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
+    Private Sub Button18_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button18.Click
+        TrendGraph(10)
+    End Sub
+
+    Private Sub Button19_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button19.Click
+        TrendGraph(15)
+    End Sub
+
+    '10試合毎の打率と通算打率の推移（古い10試合から）
+    Private Sub TrendGraph(ByVal Term As Integer)
+        Dim frm As New DispGraph
+        Dim settingID(9), endID(9) As Integer
+        Dim Graphdata(Term - 1), Ruikei(Term) As Decimal
+        Dim h, ab As Integer
+
+        For b As Integer = 0 To Term - 1
+            For k As Integer = 0 To 9
+                settingID(k) = KaisiId((Term - 1 - b) * 10 + k)
+                endID(k) = OwariId((Term - 1 - b) * 10 + k)
+            Next
+            GetTenGamesData(settingID, endID)
+            If DataSum(AtBat) > 0 Then Graphdata(b) = DataSum(Hitt) / DataSum(AtBat)
+            h += DataSum(Hitt)
+            ab += DataSum(AtBat)
+            If ab > 0 Then Ruikei(b + 1) = h / ab
+        Next
+        Ruikei(0) = Ruikei(1)
+        TenGamesLog()
+
+        frm.Term = Term
+        frm.Graphdata = Graphdata
+        frm.Ruikei = Ruikei
+        frm.Turget = TurgetName
+        frm.ShowDialog(Me)
+        frm.Dispose()
+    End Sub
+
 End Class

@@ -788,4 +788,62 @@ Partial Public Class PersonalData
 
     End Sub
 
+    ''' <summary>
+    ''' A name in neither table is returned unchanged.
+    ''' </summary>
+    Private Function FullToShort(ByVal val As String) As String
+
+        Dim NewVal As String = val
+        Dim j As Integer
+        For j = 0 To 15
+            If val = alTeam(j) Then
+                NewVal = alTeamID(j)
+                Exit For
+            End If
+            If val = nlTeam(j) Then
+                NewVal = nlTeamID(j)
+                Exit For
+            End If
+        Next
+        FullToShort = NewVal
+
+    End Function
+
+    '過去１０ゲーム成績の表（列と見出し行）
+    Private Sub DataGrid2Creat()
+
+        DataGridView2.Rows.Clear()
+        If DataGridView2.Columns.Count() < 16 Then
+            DataGridView2.Columns.Add("Day", "日付")
+            DataGridView2.Columns.Add("VS", "相手")
+            DataGridView2.Columns.Add("WL", "勝敗")
+            DataGridView2.Columns.Add("AC", "打席")
+            DataGridView2.Columns.Add("AB", "打数")
+            DataGridView2.Columns.Add("R", "得点")
+            DataGridView2.Columns.Add("H", "安打")
+            DataGridView2.Columns.Add("DoB", "２塁打")
+            DataGridView2.Columns.Add("TrB", "３塁打")
+            DataGridView2.Columns.Add("HR", "本塁打")
+            DataGridView2.Columns.Add("RBI", "打点")
+            DataGridView2.Columns.Add("SB", "盗塁")
+            DataGridView2.Columns.Add("CS", "盗塁死")
+            DataGridView2.Columns.Add("BB", "四球")
+            DataGridView2.Columns.Add("SO", "三振")
+            DataGridView2.Columns.Add("BA", "打率")
+            For Each clm As DataGridViewColumn In DataGridView2.Columns
+                clm.Width = 41
+                clm.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Next
+            DataGridView2.Columns(0).Width = 77
+            DataGridView2.Columns(15).Width = 50
+        End If
+
+        DataGridView2.Rows.Add()
+        DataGridView2.Rows(0).DefaultCellStyle.BackColor = Color.Azure
+        For Each clm As DataGridViewColumn In DataGridView2.Columns
+            DataGridView2(clm.Index, 0).Value = clm.HeaderText
+        Next
+
+    End Sub
+
 End Class

@@ -63,6 +63,18 @@ Partial Public Class PersonalData
     Dim TurgetID As String
     Dim TurgetName As String
 
+    '一覧から渡される打者名とＩＤ
+    Friend WriteOnly Property PersonalPlayerName() As String
+        Set(ByVal value As String)
+            TurgetName = value
+        End Set
+    End Property
+    Friend WriteOnly Property PersonalPlayerID() As String
+        Set(ByVal value As String)
+            TurgetID = value
+        End Set
+    End Property
+
     ''' <summary>
     ''' VB array bounds are inclusive: Team(6) holds 7 entries, index 0 to 6, and index 7 throws
     ''' IndexOutOfRangeException. TeamID has the same size.
