@@ -30,8 +30,8 @@ Partial Public Class PersonalData
         so_t.Text = DataSum(Sansin)
         sg_t.Text = DataSum(Gida)
         sf_t.Text = DataSum(Gihi)
-        ' Plate appearances = AB + BB + SH + SF + HBP. Example: 400 + 40 + 5 + 4 + 3 = 452.
-        Total = lAB + Val(bb_t.Text) + Val(sg_t.Text) + Val(sf_t.Text) + DataSum(HitByP)
+        ' Plate appearances = AB + BB + SH + SF (BB holds the hit-by-pitches). Example: 400 + 43 + 5 + 4 = 452.
+        Total = lAB + Val(bb_t.Text) + Val(sg_t.Text) + Val(sf_t.Text)
         ac_t.Text = Total
         ba_t.Text = Format(CDbl(h_t.Text) / CDbl(ab_t.Text), "0.000")
 
@@ -70,16 +70,16 @@ Partial Public Class PersonalData
 
         XD = Val(h_t.Text) + Val(bb_t.Text)
         XH2 = lAB + Val(bb_t.Text) + Val(sf_t.Text)
-        ' XH2 is on-base and XAV is slugging, so this box shows slugging minus on-base. Example:
-        ' 0.528 − 0.360 = 0.168.
-        XH2 = XD / XH2
+        ' XH2 is the batting average and XAV is slugging, so this box shows slugging minus average.
+        ' Example: 0.528 − 0.300 = 0.228.
+        XH2 = Val(h_t.Text) / lAB
         XAV = TblSu / lAB
         If lAB > 0 Then
             iso_t.Text = Format(XAV - XH2, "0.000")   'ISO
         End If
 
-        ' (TB − H + BB + SB − CS) / PA. Example: 138 / 452 = 0.305.
-        XD = (TblSu - Val(h_t.Text) + Val(bb_t.Text) + Val(sb_t.Text) - Val(cs_t.Text)) / Total
+        ' (TB − H + BB + SB − CS) / AB. Example: 138 / 400 = 0.345.
+        XD = (TblSu - Val(h_t.Text) + Val(bb_t.Text) + Val(sb_t.Text) - Val(cs_t.Text)) / lAB
         If lAB > 0 Then
             sec_t.Text = Format((XD), "0.000")            'SEC
         End If

@@ -440,7 +440,7 @@ Partial Public Class StatsDisp
                 DataGridView1.Rows.Add()
                 DataGridView1.Item(1, i).Value = Player(j)
                 DataGridView1.Item(2, i).Value = FullToShort(Team(j)(0))
-                DataGridView1.Item(3, i).Value = tmpDasuu + tmpSIKYUU + tmpGIDA + tmpGihiDa + tmpHitByP
+                DataGridView1.Item(3, i).Value = tmpDasuu + tmpSIKYUU + tmpGIDA + tmpGihiDa
                 DataGridView1.Item(4, i).Value = tmpDasuu
                 DataGridView1.Item(5, i).Value = tmpTOKUTEN
                 DataGridView1.Item(6, i).Value = tmpHITS

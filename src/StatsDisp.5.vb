@@ -170,9 +170,9 @@ Partial Public Class StatsDisp
             End If
 
             Dim PA As Integer
-            PA = Dsuu + Sik + Gd + Gh + HitB
+            PA = Dsuu + Sik + Gd + Gh
 
-            ' The threshold counts Dsuu, Sik, Gd and Gh but not HitB, while PA above adds HitB.
+            ' Sik already holds the hit-by-pitches (HitB), so the threshold and PA count them once.
             ' The > 0 test keeps players with no appearances out even when the threshold is 0.
             If Dsuu + Sik + Gd + Gh >= DaseNum And gunDe And (Dsuu + Sik + Gd + Gh) > 0 Then
                 ' Pos counts the rows added so far, so it is the index of the row just added.
@@ -199,8 +199,8 @@ Partial Public Class StatsDisp
                 ' / on Integer operands is floating division in Visual Basic, so nothing is
                 ' truncated before the value reaches Decimal.
                 If Dsuu > 0 Then
-                    p1 = (Hit + Sik) / (Dsuu + Sik + Gh)
-                    p2 = (Hit + Nrd + Snd * 2 + Hrd * 2) / Dsuu
+                    p1 = Hit / Dsuu
+                    p2 = (Hit + Nrd + Snd * 2 + Hrd * 3) / Dsuu
                     DataGridView1.Item(15, Pos).Value = Format(p2 - p1, "0.000")
                 End If
                 If Dsuu > 0 Then
