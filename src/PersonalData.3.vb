@@ -237,7 +237,7 @@ Partial Public Class PersonalData
                     BBCount = BBCount + 1
                 End If
 
-                If cResult = "敬遠" Then
+                If cResult = "敬遠" Or cBatting = "敬遠" Then
                     intenB = intenB + 1
                 End If
 
@@ -293,26 +293,27 @@ Partial Public Class PersonalData
         Dim sqlGame As String
         sqlGame = "SELECT 日付,試合ＩＤ,先攻Team,後攻Team,先攻得点,後攻得点,開始ＩＤ,終了ＩＤ "
         sqlGame = sqlGame & " FROM 試合日程 "
-        ' Three team/ID ranges are joined here. Team(0) takes games from TeamID(0) on. Team(1)
-        ' takes games from TeamID(1) up to, but not including, TeamID(0). Team(2) takes games from
-        ' TeamID(2) up to TeamID(1). The ranges stay apart only when TeamID(0) > TeamID(1) >
+        ' Three team/ID ranges are joined here. TeamID(n) is the batter's first play for Team(n),
+        ' so a range starts with the game that ends at or after it (that game starts before the
+        ' play). Team(0) takes games from TeamID(0) on. Team(1) takes games from TeamID(1) up to,
+        ' but not including, TeamID(0). Team(2) takes games from TeamID(2) up to TeamID(1). The ranges stay apart only when TeamID(0) > TeamID(1) >
         ' TeamID(2).
         sqlGame = sqlGame & " WHERE (((先攻Team = @Team0"
         sqlGame = sqlGame & " OR 後攻Team = @Team0)"
         ' The ID bounds are written into the text as numbers, while the team names go in as
         ' parameters.
-        sqlGame = sqlGame & "AND 開始ＩＤ >= " & TeamID(0).ToString & ")"
+        sqlGame = sqlGame & "AND 終了ＩＤ >= " & TeamID(0).ToString & ")"
         If Team(1) <> "" Then   '前のTeamが存在しなかったら何も行わない
             sqlGame = sqlGame & " OR ((先攻Team = @Team1"
             sqlGame = sqlGame & " OR 後攻Team = @Team1)"
             sqlGame = sqlGame & "AND (開始ＩＤ < " & TeamID(0).ToString
-            sqlGame = sqlGame & "AND 開始ＩＤ >= " & TeamID(1).ToString & "))"
+            sqlGame = sqlGame & "AND 終了ＩＤ >= " & TeamID(1).ToString & "))"
         End If
         If Team(1) <> "" Then   '前のTeamが存在しなかったら何も行わない
             sqlGame = sqlGame & " OR ((先攻Team = @Team2"
             sqlGame = sqlGame & " OR 後攻Team = @Team2)"
             sqlGame = sqlGame & "AND (開始ＩＤ < " & TeamID(1).ToString
-            sqlGame = sqlGame & "AND 開始ＩＤ >= " & TeamID(2).ToString & "))"
+            sqlGame = sqlGame & "AND 終了ＩＤ >= " & TeamID(2).ToString & "))"
         End If
 
         ' This closes the outer parenthesis opened with "(((", so every team condition sits inside
