@@ -59,9 +59,10 @@ Namespace Global.Microsoft.Office.Interop.Excel
     Public Class Sheets
         Inherits List(Of Worksheet)
 
-        Default Public Overloads ReadOnly Property Item(ByVal Index As Object) As Worksheet
+        'Sheets(1) is the first sheet
+        Default Public Shadows ReadOnly Property Item(ByVal Index As Integer) As Worksheet
             Get
-                Return MyBase.Item(CInt(Index) - 1)
+                Return MyBase.Item(Index - 1)
             End Get
         End Property
     End Class

@@ -197,32 +197,35 @@ Public Class StatsTests
         Gui.Run(Sub()
                     TwoGames()
                     Dim f = OpenStats()
-                    Dim hits, outs As Decimal() : Dim trend As Decimal() = Nothing, term As Integer
-                    Gui.OnShown(Of PersonalData)(Sub(p)
-                                                     Gui.OnShown(Of DispEnGraph)(Sub(g)
-                                                              hits = g.EnData
-                                                              g.Close()
-                                                          End Sub)
-                                                     Gui.Click(p, "Button17_Click")
-                                                     Gui.OnShown(Of DispEnGraph)(Sub(g)
-                                                              outs = g.EnData
-                                                              g.Close()
-                                                          End Sub)
-                                                     Gui.Click(p, "Button16_Click")
-                                                     Gui.OnShown(Of DispGraph)(Sub(g)
-                                                              trend = g.Graphdata
-                                                              term = g.Term
-                                                              g.Close()
-                                                          End Sub)
-                                                     Gui.Click(p, "Button18_Click")
-                                                     p.Close()
-                                                 End Sub)
+                    Gui.OnShown(Of PersonalData)(Sub(d) d.Close())
                     Dim row = Lines(f.DataGridView1).FindIndex(Function(l) l.Contains("Ichiro"))
-                    Gui.Click(f, "DataGridView1_CellContentClick", New DataGridViewCellEventArgs(1, row))
+                    Gui.Click(f, "DataGridView1_CellContentClick", New DataGridViewCellEventArgs(1, row)) 'saves the totals
+                    Dim p As New PersonalData
+                    p.PersonalPlayerName = "Ichiro Suzuki"
+                    p.PersonalPlayerID = TestDb.Scalar("SELECT ＩＤ FROM 成績集計マスタ WHERE Player = @p0", "Ichiro Suzuki").ToString
+                    p.Show()
+                    Dim hits, outs, trend As Decimal(), term As Integer
+                    Gui.OnShown(Of DispEnGraph)(Sub(g)
+                                                    hits = g.EnData
+                                                    g.Close()
+                                                End Sub)
+                    Gui.Click(p, "Button17_Click")
+                    Gui.OnShown(Of DispEnGraph)(Sub(g)
+                                                    outs = g.EnData
+                                                    g.Close()
+                                                End Sub)
+                    Gui.Click(p, "Button16_Click")
+                    Gui.OnShown(Of DispGraph)(Sub(g)
+                                                  trend = g.Graphdata
+                                                  term = g.Term
+                                                  g.Close()
+                                              End Sub)
+                    Gui.Click(p, "Button18_Click")
                     Assert.Equal({1D, 1D, 0D, 0D, 0D, 1D}, hits)   '右翼 右中間 中堅 左中間 左翼 内野
                     Assert.Equal({1D, 0D, 0D, 1D}, outs)           'ゴロ フライ ポップ 三振
                     Assert.Equal(10, term)
                     Assert.Equal(0.6D, trend(9))                   'the last ten games: 3 for 5
+                    p.Close()
                     f.Close()
                 End Sub)
     End Sub
@@ -233,9 +236,9 @@ Public Class StatsTests
                     TwoGames()
                     Dim f = OpenStats()
                     Dim dir = Path.GetDirectoryName(GetType(StatsDisp).Assembly.Location)
-                    Dim before = Directory.GetFiles(dir, "Book*_Sheet1.txt")
+                    Array.ForEach(Directory.GetFiles(dir, "Book*_Sheet1.txt"), AddressOf File.Delete)
                     Gui.Click(f, "Button6_Click")
-                    Dim sheet = Directory.GetFiles(dir, "Book*_Sheet1.txt").Except(before).Single()
+                    Dim sheet = Directory.GetFiles(dir, "Book*_Sheet1.txt").Single()
                     Dim text = File.ReadAllLines(sheet)
                     File.Delete(sheet)
                     Dim grid = Lines(f.DataGridView1)
