@@ -301,6 +301,9 @@ Partial Public Class StatsDisp
             PreBattingKind()
             BattingKind()
             Data3LoadSumi = True
+            '個人データが読めるよう、打者一覧のクリックと同じく保存
+            CalculatedData1_Save()
+            CalculatedData2_Save()
             Me.Cursor = Cursors.Default
         End If
         DoWriteList()

@@ -177,6 +177,7 @@ Public Class StatsTests
                                                      log = Lines(p.DataGridView2)
                                                      p.Close()
                                                  End Sub)
+                    Gui.Click(f, "Button4_Click") 'view 3 first: its tendencies are then computed before the click
                     Dim row = Lines(f.DataGridView1).FindIndex(Function(l) l.Contains("Ichiro"))
                     Gui.Click(f, "DataGridView1_CellContentClick", New DataGridViewCellEventArgs(1, row))
                     Assert.Equal("Ichiro Suzuki|Seattle Mariners|右翼手|左打ち|51", String.Join("|", shown("TurgetName_t"), shown("Team_t"), shown("Defens_t"), shown("Batters_t"), shown("BackNo_t")))
