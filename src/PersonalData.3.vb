@@ -237,7 +237,7 @@ Partial Public Class PersonalData
                     BBCount = BBCount + 1
                 End If
 
-                If cResult = "敬遠" Then
+                If cResult = "敬遠" Or cBatting = "敬遠" Then
                     intenB = intenB + 1
                 End If
 
@@ -293,26 +293,27 @@ Partial Public Class PersonalData
         Dim sqlGame As String
         sqlGame = "SELECT 日付,試合ＩＤ,先攻Team,後攻Team,先攻得点,後攻得点,開始ＩＤ,終了ＩＤ "
         sqlGame = sqlGame & " FROM 試合日程 "
-        ' Three team/ID ranges are joined here. Team(0) takes games from TeamID(0) on. Team(1)
-        ' takes games from TeamID(1) up to, but not including, TeamID(0). Team(2) takes games from
-        ' TeamID(2) up to TeamID(1). The ranges stay apart only when TeamID(0) > TeamID(1) >
+        ' Three team/ID ranges are joined here. TeamID(n) is the batter's first play for Team(n),
+        ' so a range starts with the game that ends at or after it (that game starts before the
+        ' play). Team(0) takes games from TeamID(0) on. Team(1) takes games from TeamID(1) up to,
+        ' but not including, TeamID(0). Team(2) takes games from TeamID(2) up to TeamID(1). The ranges stay apart only when TeamID(0) > TeamID(1) >
         ' TeamID(2).
         sqlGame = sqlGame & " WHERE (((先攻Team = @Team0"
         sqlGame = sqlGame & " OR 後攻Team = @Team0)"
         ' The ID bounds are written into the text as numbers, while the team names go in as
         ' parameters.
-        sqlGame = sqlGame & "AND 開始ＩＤ >= " & TeamID(0).ToString & ")"
+        sqlGame = sqlGame & "AND 終了ＩＤ >= " & TeamID(0).ToString & ")"
         If Team(1) <> "" Then   '前のTeamが存在しなかったら何も行わない
             sqlGame = sqlGame & " OR ((先攻Team = @Team1"
             sqlGame = sqlGame & " OR 後攻Team = @Team1)"
             sqlGame = sqlGame & "AND (開始ＩＤ < " & TeamID(0).ToString
-            sqlGame = sqlGame & "AND 開始ＩＤ >= " & TeamID(1).ToString & "))"
+            sqlGame = sqlGame & "AND 終了ＩＤ >= " & TeamID(1).ToString & "))"
         End If
         If Team(1) <> "" Then   '前のTeamが存在しなかったら何も行わない
             sqlGame = sqlGame & " OR ((先攻Team = @Team2"
             sqlGame = sqlGame & " OR 後攻Team = @Team2)"
             sqlGame = sqlGame & "AND (開始ＩＤ < " & TeamID(1).ToString
-            sqlGame = sqlGame & "AND 開始ＩＤ >= " & TeamID(2).ToString & "))"
+            sqlGame = sqlGame & "AND 終了ＩＤ >= " & TeamID(2).ToString & "))"
         End If
 
         ' This closes the outer parenthesis opened with "(((", so every team condition sits inside
@@ -785,6 +786,64 @@ Partial Public Class PersonalData
 
         End If
 
+
+    End Sub
+
+    ''' <summary>
+    ''' A name in neither table is returned unchanged.
+    ''' </summary>
+    Private Function FullToShort(ByVal val As String) As String
+
+        Dim NewVal As String = val
+        Dim j As Integer
+        For j = 0 To 15
+            If val = alTeam(j) Then
+                NewVal = alTeamID(j)
+                Exit For
+            End If
+            If val = nlTeam(j) Then
+                NewVal = nlTeamID(j)
+                Exit For
+            End If
+        Next
+        FullToShort = NewVal
+
+    End Function
+
+    '過去１０ゲーム成績の表（列と見出し行）
+    Private Sub DataGrid2Creat()
+
+        DataGridView2.Rows.Clear()
+        If DataGridView2.Columns.Count() < 16 Then
+            DataGridView2.Columns.Add("Day", "日付")
+            DataGridView2.Columns.Add("VS", "相手")
+            DataGridView2.Columns.Add("WL", "勝敗")
+            DataGridView2.Columns.Add("AC", "打席")
+            DataGridView2.Columns.Add("AB", "打数")
+            DataGridView2.Columns.Add("R", "得点")
+            DataGridView2.Columns.Add("H", "安打")
+            DataGridView2.Columns.Add("DoB", "２塁打")
+            DataGridView2.Columns.Add("TrB", "３塁打")
+            DataGridView2.Columns.Add("HR", "本塁打")
+            DataGridView2.Columns.Add("RBI", "打点")
+            DataGridView2.Columns.Add("SB", "盗塁")
+            DataGridView2.Columns.Add("CS", "盗塁死")
+            DataGridView2.Columns.Add("BB", "四球")
+            DataGridView2.Columns.Add("SO", "三振")
+            DataGridView2.Columns.Add("BA", "打率")
+            For Each clm As DataGridViewColumn In DataGridView2.Columns
+                clm.Width = 41
+                clm.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+            Next
+            DataGridView2.Columns(0).Width = 77
+            DataGridView2.Columns(15).Width = 50
+        End If
+
+        DataGridView2.Rows.Add()
+        DataGridView2.Rows(0).DefaultCellStyle.BackColor = Color.Azure
+        For Each clm As DataGridViewColumn In DataGridView2.Columns
+            DataGridView2(clm.Index, 0).Value = clm.HeaderText
+        Next
 
     End Sub
 
