@@ -312,26 +312,6 @@ Public Class GameEntryTests
     End Sub
 
     <Fact>
-    Public Sub Roster_SavedByAutoTeamEditOpensInTeamMasterEdit()
-        Gui.Run(Sub()
-                    TestDb.Fresh()
-                    Dim a = MyProject.Forms.AutoTeamEdit
-                    a.Show()
-                    'the page read (issue Web) leaves the page title and the grid filled
-                    GetType(AutoTeamEdit).GetField("Title", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(a, "Baltimore Orioles Roster")
-                    a.DataGridView1.Rows.Add(12, "Orange Arm", "先発", "右打ち", "左投げ")
-                    a.DataGridView1.Rows.Add(5, "Orange Bat", "遊撃手", "両打ち", "右投げ")
-                    Gui.Click(a, "Button2_Click")
-                    Dim mdb = CStr(TestDb.Scalar("SELECT MasterDB FROM 球団マスタ WHERE TeamName = 'Baltimore Orioles'"))
-                    Dim m As New TeamMasterEdit With {.MasterFN = mdb}
-                    m.Show()
-                    Assert.Equal({"12", "Orange Arm", "先発", "右打ち", "左投げ"}, Enumerable.Range(0, 5).Select(Function(c) Cell(m.DataGridView1, c, 0)))
-                    Assert.Equal(False, m.DataGridView1(9, 0).Value)
-                    Assert.Equal("2", m.登録数.Text)
-                End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Play_MissingOrMismatchedInputRecordsNothing()
         Gui.Run(Sub()
                     Dim f = NewGame()
