@@ -57,7 +57,7 @@ Partial Public Class NewCalculation
             End If
         Next
         i = ccnt - 1
-        DataGridView1.Sort(DataGridView1.Columns.Item("data"), System.ComponentModel.ListSortDirection.Descending)
+        DataGridView1.Sort(New DataSorter(Me))
         ' Ranks are written after sorting, so rank 1 is the highest value. Tied values still
         ' get distinct consecutive ranks.
         For cnt = 0 To i
@@ -146,6 +146,23 @@ Partial Public Class NewCalculation
         e.Handled = True
 
     End Sub
+
+    ' Mono's DataGridView.Sort(column, direction) never raises SortCompare (it compares the texts as
+    ' whole numbers): the rows are sorted through the form's own SortCompare handler, descending.
+    Private Class DataSorter
+        Implements IComparer
+        Private ReadOnly Frm As NewCalculation
+
+        Public Sub New(ByVal f As NewCalculation)
+            Frm = f
+        End Sub
+
+        Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
+            Dim e As New DataGridViewSortCompareEventArgs(Frm.DataGridView1.Columns.Item("data"), x.Cells(3).Value, y.Cells(3).Value, x.Index, y.Index)
+            Frm.DataGridView1_SortCompare(Frm.DataGridView1, e)
+            Return -e.SortResult
+        End Function
+    End Class
 
     Private Sub ExcelWrite(ByVal maxRow As Integer)
         Dim objExcel As New Microsoft.Office.Interop.Excel.Application

@@ -354,7 +354,7 @@ CatchErr:
                             If WkTeam = BelogTeam(J) Then
                                 If ShortName(J) = "" Then
                                     DataGridView1.Item(2, J).Value = WkBatter
-                                    DataGridView1.Item(10, J).Value = 1
+                                    DataGridView1.Item(12, J).Value = 1
                                     ' One pair is stored per matching result row. The batter query
                                     ' is not DISTINCT, so a batter can appear several times and
                                     ' KetsuCount counts rows, not players.
@@ -453,7 +453,7 @@ CatchErr:
                             If Namefirst = Mid(Henkan, 1, 1) Then
                                 If ShortName(J) = "" Then
                                     DataGridView1.Item(2, J).Value = WkBatter
-                                    DataGridView1.Item(10, J).Value = 1
+                                    DataGridView1.Item(12, J).Value = 1
                                     NameKetsu2(I) = WkBatter
                                     NameKetsu(I) = FullName(J)
                                     I = I + 1
@@ -568,6 +568,8 @@ CatchErr:
         Dim RowIndex
         ' Header cells give a negative row index.
         If e.RowIndex < 0 Then Exit Sub
+        ' Writing the flag column raises this event again (Mono raises it even for an equal value).
+        If e.ColumnIndex = 12 Then Exit Sub
 
         ' Focus is called and returns whether the grid could take focus; when it cannot, the
         ' change is not flagged.
