@@ -17,7 +17,8 @@ Public Class CalendarCell
     Inherits DataGridViewTextBoxCell
 
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
-        MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+        ' DataGridViewTextBoxCell's own InitializeEditingControl is not called: under Mono it puts its
+        ' TextBox in the DateTimePicker's place
         Dim ctl As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
         If IsDate(Me.Value) Then
             ctl.Value = CDate(Me.Value)
