@@ -20,7 +20,7 @@ Partial Public Class AutoCollection
 			Codes2 = InStr(Codes1, rTest(Ln), " to ")
 			' If no " to " follows, nothing is searched and the result stays 不明.
 			If Codes2 > Codes1 Then
-				TachikanLen = Trim(Mid(rTest(Ln), Codes1 + 1, Codes2 - Codes1))
+				TachikanLen = Mid(rTest(Ln), Codes1 + 1, Codes2 - Codes1)
 			End If
 		Else
 			TachikanLen = Mid(rTest(Ln), 1, Codes1)

@@ -170,6 +170,7 @@ Partial Public Class AutoCollection
 
     Private Sub RepairData()
         Dim jCount, iCount, ErCount As Integer
+        Dim OnRoster(200) As Boolean
         Dim Point As Integer
         Dim wLOB As Integer
 
@@ -285,9 +286,9 @@ Partial Public Class AutoCollection
                     ' The batter text is replaced with the roster's full spelling so that later
                     ' steps compare exact names.
                     Batter(iCount) = wName(jCount)
+                    OnRoster(iCount) = True
                     Exit For
                 End If
-                ErCount = ErCount + 1
             Next
         Next
         '----後攻チーム処理======================
@@ -334,10 +335,11 @@ Partial Public Class AutoCollection
                 iLnm = Mid(wName(jCount), Point + 1, Len(wName(jCount)) - Point)
                 If InStr(iFnm, wFNm) And InStr(iLnm, wLNm) Then
                     Batter(iCount) = wName(jCount)
+                    OnRoster(iCount) = True
                     Exit For
                 End If
-                ErCount = ErCount + 1
             Next
+            If Not OnRoster(iCount) Then ErCount = ErCount + 1
 
             ' The text after the first space is looked up inside the full team names chosen above.
             ' When both names contain it, the second team wins.

@@ -200,6 +200,8 @@ Public Class WebTests
                         Assert.Equal("Boston Red Sox|2|9|Zed Zane|空振り|三振||0|0|0|0|1|0|0|1|1|代打|Carl Pitts", row(12))
                         Assert.Equal("New York Yankees|2|7|Pat Page|不明|安打|中堅|0|0|0|0|1|0|0|0|1|左翼|Sam Stone", row(16))
                         Assert.Equal("|||LOB|5|7|5|7||||||||||", row(23))
+                        ' every batter is on his team's roster: no roster warning
+                        Assert.DoesNotContain(Gui.Messages, Function(m) m.Contains("未整備"))
                         Gui.Messages.Clear()
                         Gui.Click(f, "Button1_Click")
                         Assert.DoesNotContain("×", Gui.Messages.Single())
@@ -237,6 +239,34 @@ Public Class WebTests
                                                        End Sub)
                         Gui.Click(f, "Button11_Click")
                         Assert.True(listed > 0)
+                        f.Close()
+                    End Sub)
+        Finally
+            site.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AutoCollectionReadsADoublePlayAndWarnsOfABatterOnNoRoster()
+        Dim pages = GamePages()
+        pages("/mlb/playbyplay?gameId=1") = pages("/mlb/playbyplay?gameId=1").Replace("Otis Orr fouled out to catcher.", "Otis Orr grounded into double play, second to shortstop to first, Ned Nash out at second.")
+        Dim site = Serve(pages)
+        Try
+            Gui.Run(Sub()
+                        Dim db = TestDb.Fresh()
+                        Roster(db, "BOSMaster", Boston)
+                        Roster(db, "NYYMaster", Yankees.Take(8).ToArray()) 'Rob Reed is on neither roster
+                        Dim f As New AutoCollection
+                        f.Show()
+                        WaitPage(f.WebBrowser1)
+                        Gui.Click(f, "Button3_Click")
+                        f.DataGridView1(0, 0).Value = True
+                        Gui.MsgAnswer = DialogResult.No
+                        Gui.Click(f, "Button4_Click")
+                        Dim g = f.DataGridView2
+                        Dim dp = Enumerable.Range(0, g.Rows.Count).First(Function(i) CStr(g(4, i).Value) = "Otis Orr")
+                        Assert.Equal("ゴロ|併殺|２ｎｄ", String.Join("|", g(5, dp).Value, g(6, dp).Value, g(7, dp).Value))
+                        Assert.Contains(Gui.Messages, Function(m) m.Contains("未整備"))
                         f.Close()
                     End Sub)
         Finally
