@@ -16,7 +16,7 @@ CREATE TABLE 成績集計結果6 (ＩＤ int, Dasuu int, Gida int, Gihi int, Tok
 CREATE TABLE 成績集計結果7 (ＩＤ int, Dasuu int, Gida int, Gihi int, Tokuten int, RBI int, Hits int, Niruida int, Sanruida int, Honruida int, Sansin int, Tourui int, TouruiSi int, Sikyuu int, Grounded int, Flied int, DoubleP int, HitByP int, Keien int);
 CREATE TABLE 成績集計結果8 (ＩＤ int, Dasuu int, Gida int, Gihi int, Tokuten int, RBI int, Hits int, Niruida int, Sanruida int, Honruida int, Sansin int, Tourui int, TouruiSi int, Sikyuu int, Grounded int, Flied int, DoubleP int, HitByP int, Keien int);
 CREATE TABLE 成績集計結果9 (ＩＤ int, Dasuu int, Gida int, Gihi int, Tokuten int, RBI int, Hits int, Niruida int, Sanruida int, Honruida int, Sansin int, Tourui int, TouruiSi int, Sikyuu int, Grounded int, Flied int, DoubleP int, HitByP int, Keien int);
-CREATE TABLE 打撃傾向集計 (ＩＤ int, GK1 int, GK2 int, GKS int, GK3 int, GKC int, GKP int, FKR int, FKC int, FKL int, PK1 int, PK2 int, PKS int, PK3 int, PKC int, PKP int, SWI int, LOK int, LOB int, INF int, RHit int, RCHit int, CHit int, LCHit int, LHit int, RPBA int, LPBA int, R_AB int, L_AB int);
+CREATE TABLE 打撃傾向集計 (ＩＤ int, GK1 int, GK2 int, GKS int, GK3 int, GKC int, GKP int, FKR int, FKC int, FKL int, PKC int, PKP int, PK1 int, PK2 int, PKS int, PK3 int, SWI int, LOK int, LOB int, INF int, RHit int, RCHit int, CHit int, LCHit int, LHit int, RPBA int, LPBA int, R_AB int, L_AB int);
 CREATE TABLE 成績集計Ｉｎｄｅｘ (記録日 nvarchar(50) COLLATE NOCASE, ＭａｘＩＤ int, ＬａｔｅｓｔＤａｔｅ nvarchar(50) COLLATE NOCASE);
 CREATE TABLE 成績集計Ｉｎｄｅｘ２ (記録日 nvarchar(50) COLLATE NOCASE, ＭａｘＩＤ int, ＬａｔｅｓｔＤａｔｅ nvarchar(50) COLLATE NOCASE);
 INSERT INTO 球団マスタ (TeamName, League, TeamID, MasterDB, LineupDB) VALUES

@@ -13,7 +13,7 @@ Public Class StatsTests
         "Seattle Mariners|Justin Smoak|フライ|アウト|左翼|0|0|0|0|0|0|１塁",
         "Seattle Mariners|Ichiro Suzuki|四球|敬遠||0|0|0|0|1|0|右翼",
         "Seattle Mariners|Ichiro Suzuki|ライナー|２塁打|右中間|0|0|1|1|1|0|右翼",
-        "Seattle Mariners|Justin Smoak|フライ|アウト|左翼|0|0|0|0|0|0|１塁",
+        "Seattle Mariners|Justin Smoak|ポップ|アウト|２ｎｄ|0|0|0|0|0|0|１塁",
         "Seattle Mariners|Ichiro Suzuki|空振り|三振||0|0|0|0|0|0|右翼"}
     Private Shared ReadOnly Game2 As String() = {
         "Seattle Mariners|Ichiro Suzuki|フライ|本塁打|右翼越え|0|0|1|1|0|0|右翼",
@@ -140,6 +140,10 @@ Public Class StatsTests
                     Dim again = OpenStats()
                     Gui.Click(again, "RegBatCount_Click")
                     Assert.Equal(before, Lines(again.DataGridView1))
+                    ' view 3 read back: Smoak's pop-out to 2nd under 一塁 二塁 遊撃 三塁 捕手 投手
+                    Gui.Click(again, "Button4_Click")
+                    Dim smoak = Lines(again.DataGridView1).First(Function(l) l.Contains("Smoak")).Split("|"c)
+                    Assert.Equal("0|1|0|0|0|0", String.Join("|", smoak.Skip(12).Take(6)))
                     again.Close()
                 End Sub)
     End Sub
