@@ -370,8 +370,8 @@ CatchErr:
                         Else
                             TeamSearch = TeamSearch + 1
                         End If
-                        If TeamSearch > 0 And WKKetsuCnt > 0 Then
-                            If WKKetsu(WKKetsuCnt - 1) <> WkBatter Then
+                        If TeamSearch > 0 Then
+                            If WKKetsuCnt = 0 OrElse WKKetsu(WKKetsuCnt - 1) <> WkBatter Then
                                 WKKetsu(WKKetsuCnt) = WkBatter
                                 WKKetsuCnt = WKKetsuCnt + 1
                             End If
@@ -431,6 +431,7 @@ CatchErr:
         GetData = SelCom.ExecuteReader()
         I = 0
         WKKetsuCnt = 0
+        ReDim WKKetsu(100)
 
         '投手を抽出（試合データをすべて調べる）
         I = 0
@@ -465,8 +466,8 @@ CatchErr:
                             Else
                                 TeamSearch = TeamSearch + 1
                             End If
-                            If TeamSearch > 0 And WKKetsuCnt > 0 Then
-                                If WKKetsu(WKKetsuCnt - 1) <> WkBatter Then
+                            If TeamSearch > 0 Then
+                                If WKKetsuCnt = 0 OrElse WKKetsu(WKKetsuCnt - 1) <> WkBatter Then
                                     WKKetsu(WKKetsuCnt) = WkBatter
                                     WKKetsuCnt = WKKetsuCnt + 1
                                 End If
