@@ -42,16 +42,15 @@ Partial Public Class InputData
 				DataGridView1(4, mg + 1).Value = val2           '走者
 				DataGridView1(5, mg + 1).Value = "代走"
 				DataGridView1(17, mg + 1).Value = "代走"
-				' The pinch-runner row gets zero in columns 8 to 14, so replaying it adds no runs
-				' or RBI to the box score.
-				For ii = 8 To 14
+				' The pinch-runner row gets zero in columns 8 to 15, so replaying it adds no runs,
+				' RBI or LOB to the box score.
+				For ii = 8 To 15
 					DataGridView1(ii, mg + 1).Value = 0
 				Next ii
-				DataGridView1(15, mg + 1).Value = OutCounts
+				DataGridView1(16, mg + 1).Value = OutCounts
 				GameID += 1
-				' RowCount was read before the insert, so this covers only the first RowCount
-				' rows.
-				For i = 0 To RowCount - 1    '行数分カウントアップを繰り返す
+				' RowCount was read before the insert, so the rows now run from 0 to RowCount.
+				For i = 0 To RowCount    '行数分カウントアップを繰り返す
 					DataGridView1(0, i).Value = i + 1     '打順
 				Next i
 				' Only one row is added per call.
@@ -401,7 +400,7 @@ Partial Public Class InputData
 			Next i
 		End If
 		' Reads the latest recorded row. Column 5 is the action, 6 the result, 10 RBI, 11 runs and
-		' 15 the out count stored as LOB.
+		' 15 the LOB, read into OutCount.
 		BatName = DataGridView1(5, GameID - 2).Value
 		If BatName = "四球" Or BatName = "死球" Or BatName = "犠打" Or BatName = "犠飛" Or BatName = "打撃妨害" Or BatName = "代走" Then
 			AttackCount = 0

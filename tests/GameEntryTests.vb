@@ -340,4 +340,26 @@ Public Class GameEntryTests
                     Assert.Equal("1", f.OutCount.Text)
                 End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PinchRunner_RowHasOutsNoLobAndItsOwnId()
+        Gui.Run(Sub()
+                    Dim f = NewGame()
+                    Play(f, "ゴロ", "安打")                                     'Red1 on first
+                    Play(f, "見逃し", "三振", "")                               'Red2 out 1
+                    f.SakiPR_cmb.Text = "１塁"
+                    Gui.OnShown(Of DaisouSet)(Sub(d)
+                                                  PickRow(d.DataGridView1, 1, "RedPR")
+                                                  Gui.Click(d, "FirstButton_Click")
+                                                  Gui.Click(d, "Button5_Click")
+                                              End Sub)
+                    Gui.Click(f, "SakiPinch_Click")                            'runs for Red1, not the latest batter
+                    Gui.Click(f, "Button4_Click")
+                    Assert.Equal("(代)RedPR 0 0 0 0 0 0 0", Box(f)(1))
+                    Gui.Click(f, "Button1_Click")
+                    Dim rows = TestDb.Rows("SELECT ＩＤ, 打者, ＬＯＢ, ＯＵＴ数 FROM 試合結果 ORDER BY ＩＤ").Rows
+                    Assert.Equal({"101 Red1 0 0", "102 RedPR 0 1", "103 Red2 1 0"},
+                                 rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CStr(v).Trim()))))
+                End Sub)
+    End Sub
 End Class
