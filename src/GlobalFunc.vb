@@ -91,6 +91,15 @@ Module GlobalFunc
 
     End Function
 
+    ''' <summary>
+    ''' Click handler for a RadioButton with AutoCheck off. Mono's RadioButton.OnClick flips
+    ''' Checked before raising Click, where .NET's leaves it; this flips it back, so the form's own
+    ''' toggling holds as on .NET. On .NET it does nothing.
+    ''' </summary>
+    Sub UndoMonoFlip(ByVal sender As Object, ByVal e As EventArgs)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then sender.Checked = Not sender.Checked
+    End Sub
+
     '英→日変換（ポジション）
     Function EJhenkan(ByVal val As String) As Object
         Dim wStr As String = ""

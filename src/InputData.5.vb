@@ -209,6 +209,7 @@ OKData:
     End Sub
 
     Private Sub RadioButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.Click
+        UndoMonoFlip(sender, e)   ' the state before the click, as .NET gives it
 
         If RadioButton1.Checked = True Then
             RadioButton1.Checked = False
@@ -225,6 +226,7 @@ OKData:
     End Sub
 
     Private Sub RadioButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
+        UndoMonoFlip(sender, e)
         If RadioButton2.Checked = True Then
             RadioButton2.Checked = False
             SecondMan = ""
@@ -237,6 +239,7 @@ OKData:
     End Sub
 
     Private Sub RadioButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.Click
+        UndoMonoFlip(sender, e)
         If RadioButton3.Checked = True Then
             RadioButton3.Checked = False
             ThirdMan = ""

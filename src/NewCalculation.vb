@@ -125,6 +125,8 @@ Partial Public Class NewCalculation
                 'コントロールの分だけループ
 
                 Radio(ctl_cnt) = cont
+                ' SetRadiTips ticks on MouseDown; this keeps Mono's flip on the click from undoing it.
+                AddHandler cont.Click, AddressOf UndoMonoFlip
                 ' ctl_cnt only advances on radio buttons, so the entries in Radio are packed with
                 ' no gaps.
                 ctl_cnt += 1

@@ -135,7 +135,7 @@ Public Class GameEntryTests
                                                   d.ComboBox1.Text = "Red2"
                                                   Gui.Click(d, "Button1_Click")
                                               End Sub)
-                    Gui.Click(f, "RadioButton1_Click")        'Red2 put on first
+                    f.RadioButton1.PerformClick()             'Red2 put on first
                     Play(f, "ゴロ", "安打")                   'Red5 single: Red3 to third, Red2 to second
                     Assert.Equal({"Red5", "Red2", "Red3"}, {f.Firstman_l.Text, f.Secondman_l.Text, f.Thirdman_l.Text})
                     Play(f, "ゴロ", "アウト", "遊撃")          'Red6 out 3: sides change
@@ -360,6 +360,23 @@ Public Class GameEntryTests
                     Dim rows = TestDb.Rows("SELECT ＩＤ, 打者, ＬＯＢ, ＯＵＴ数 FROM 試合結果 ORDER BY ＩＤ").Rows
                     Assert.Equal({"101 Red1 0 0", "102 RedPR 0 1", "103 Red2 1 0"},
                                  rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CStr(v).Trim()))))
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Bases_MouseClickEmptiesAnOccupiedBaseAndFillsAnEmptyOne()
+        Gui.Run(Sub()
+                    Dim f = NewGame()
+                    Play(f, "ゴロ", "安打")                                     'Red1 on first
+                    Gui.OnShown(Of RunnerSet)(Sub(d)
+                                                  d.ComboBox1.Text = "Red9"
+                                                  Gui.Click(d, "Button1_Click")
+                                              End Sub)
+                    f.RadioButton1.PerformClick()                              'first emptied, no RunnerSet
+                    Assert.Equal({"False", ""}, {CStr(f.RadioButton1.Checked), f.Firstman_l.Text})
+                    f.RadioButton1.PerformClick()                              'RunnerSet puts Red9 there
+                    Play(f, "ゴロ", "安打")                                     'Red2 single: Red9 to second
+                    Assert.Equal({"Red2", "Red9"}, {f.Firstman_l.Text, f.Secondman_l.Text})
                 End Sub)
     End Sub
 End Class
