@@ -259,8 +259,9 @@ Public Class DejaInputCheck
 
     Private Sub MaskedTextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaskedTextBox1.TextChanged
         ' An unfilled mask is skipped so a blank entry keeps the previous SearchDate. Partly
-        ' filled text is still passed on.
-        If MaskedTextBox1.Text = "    /  /" Then
+        ' filled text is still passed on. Mono's text keeps the prompts ("____/__/__" before the
+        ' designer sets the space prompt, then "    /  /  "), so they are read as trailing spaces.
+        If RTrim(Replace(MaskedTextBox1.Text, "_", " ")) = "    /  /" Then
             Exit Sub
         ElseIf MaskedTextBox1.Text = vbNullString Then
             Exit Sub

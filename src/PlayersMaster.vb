@@ -534,11 +534,10 @@ CatchErr:
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
-        ' Rows.Add appends after the last data row, so the new row's index is MaxRow + 1; flag 2
-        ' makes Button2 insert it.
-        DataGridView1.Rows.Add()
+        ' Rows.Add returns the new row's index, which becomes MaxRow (on an empty master it follows
+        ' Load's row 0, so it is not MaxRow + 1); flag 2 makes Button2 insert it.
+        MaxRow = DataGridView1.Rows.Add()
 
-        MaxRow = MaxRow + 1
         DataGridView1.Item(12, MaxRow).Value = 2
 
     End Sub

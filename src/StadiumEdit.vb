@@ -211,7 +211,9 @@ Public Class StadiumEdit
         If Me.DataGridView1.Focus = False Then
             Exit Sub
         End If
-        If e.ColumnIndex = 0 Then
+        ' The flag write raises this event again; Mono raises it for an equal value too, and on the
+        ' new-entry row the flag reads back empty until the row is added, so it never ends.
+        If e.ColumnIndex = 0 Or e.ColumnIndex = 6 Then
             Exit Sub
         End If
 

@@ -241,6 +241,12 @@ Public Class TeamMasterEdit
             Return
         End If
 
+        ' Mono raises this event for the flag written on the new-entry row, where the flag reads
+        ' back empty until the row is added, so the write would repeat without end.
+        If e.ColumnIndex = 6 AndAlso DataGridView1.Rows(e.RowIndex).IsNewRow Then
+            Return
+        End If
+
         CurX = DataGridView1.CurrentRow.Index
 
         ' A row already marked 2 must stay an insert.
@@ -404,10 +410,11 @@ Public Class TeamMasterEdit
                         DataGridView1(5, i).Value = nTOURAI(j)
                     Else
                         ' Otherwise previous teams 2 and 3 are written back unchanged; the row
-                        ' updates only if it was edited.
+                        ' updates only if it was edited or added (he is in the master already).
                         DataGridView1(7, i).Value = SQLstr2(j)
                         DataGridView1(8, i).Value = SQLstr3(j)
                         DataGridView1(5, i).Value = nTOURAI(j)
+                        If DataGridView1(6, i).Value = 2 Then DataGridView1(6, i).Value = 1
                     End If
                     flag = True
                     Exit For

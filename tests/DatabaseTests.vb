@@ -39,6 +39,18 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub StadiumTypedIntoTheBlankBottomRowStays()
+        Gui.Run(Sub()
+                    TestDb.Fresh()
+                    Dim f As New StadiumEdit
+                    f.Show()
+                    Gui.TypeInto(f.DataGridView1, 1, 0, "Fenway Park")
+                    Assert.Equal("Fenway Park", f.DataGridView1(1, 0).Value)
+                    Assert.Equal(1, f.DataGridView1(6, 0).Value)
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DbSettingChoiceIsUsedAfterRestartAndWrongCodeIsRefused()
         Dim settings = MLBDataEdit.My.MySettings.Default
         Try

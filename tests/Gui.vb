@@ -55,6 +55,15 @@ Public Module Gui
         End Try
     End Sub
 
+    ''' <summary>Types text into a grid cell as the user does: focus, current cell, edit, commit.</summary>
+    Public Sub TypeInto(ByVal g As DataGridView, ByVal col As Integer, ByVal row As Integer, ByVal text As String)
+        g.Focus()
+        g.CurrentCell = g(col, row)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+    End Sub
+
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Not f.Modal Then Continue For

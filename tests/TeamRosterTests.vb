@@ -109,4 +109,34 @@ Public Class TeamRosterTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub RowsAddedOrTypedBelowAreSavedOnceInThePlayerMaster()
+        Gui.Run(Sub()
+                    TestDb.Fresh()
+                    TestDb.Scalar("CREATE TABLE BOSMaster (NO int, NAME varchar(30), Position varchar(30), Batting varchar(10), Throw varchar(50), 移籍 int)")
+                    TestDb.Scalar("INSERT INTO BOSMaster VALUES (5, 'Adam Ace', 'SS', 'R', 'R', 0)")
+                    For Each n In {"Adam Ace", "Ben Bell"}
+                        TestDb.Scalar("INSERT INTO 選手マスタ (フルネーム,守備,打撃,送球,背番号,所属球団) VALUES (@p0,'SS','R','R',1,'Boston Red Sox')", n)
+                    Next
+                    Dim t As New TeamMasterEdit With {.MasterFN = "BOSMaster"}
+                    t.Show()
+                    Dim g = t.DataGridView1
+                    ' Ben Bell (in the master) on a row added with 行追加, Cal Cole typed into the blank bottom row
+                    t.LineAdd.PerformClick()
+                    For Each p In {({1, "7", "Ben Bell"}), ({2, "8", "Cal Cole"})}
+                        Gui.TypeInto(g, 0, p(0), p(1))
+                        Gui.TypeInto(g, 1, p(0), p(2))
+                        For c = 2 To 4
+                            g(c, p(0)).Value = {"", "", "左翼手", "左打ち", "左投げ"}(c)
+                        Next
+                    Next
+                    t.Registr.PerformClick()
+                    Assert.Empty(Gui.Messages)
+                    Assert.Equal({"5|Adam Ace|SS", "7|Ben Bell|LF", "8|Cal Cole|LF"}, TestDb.Rows("SELECT NO, NAME, Position FROM BOSMaster ORDER BY NO").Rows _
+                                 .Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+                    Assert.Equal({"Adam Ace", "Ben Bell", "Cal Cole"}, TestDb.Rows("SELECT フルネーム FROM 選手マスタ ORDER BY 登録番号").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+                    Assert.Equal(7L, TestDb.Scalar("SELECT 背番号 FROM 選手マスタ WHERE フルネーム = 'Ben Bell'"))
+                End Sub)
+    End Sub
+
 End Class

@@ -230,13 +230,17 @@ Public Class WebTests
                         Gui.Click(f, "Label1_Click")
                         WaitPage(f.WebBrowser1)
                         Assert.Contains("scoreboard", f.WebBrowser1.Url.ToString())
-                        Dim listed = 0
+                        ' the game list starts a month before today: a game played today is listed, the 2008 game is not
+                        Dim today = Format(Now, "yyyy/MM/dd")
+                        TestDb.Scalar("INSERT INTO 試合日程 (日付,試合ＩＤ,球場,先攻Team,後攻Team,先攻得点,後攻得点,開始ＩＤ,終了ＩＤ)" &
+                                      " SELECT @p0,試合ＩＤ,球場,先攻Team,後攻Team,先攻得点,後攻得点,開始ＩＤ,終了ＩＤ FROM 試合日程", today)
+                        Dim listed As String() = Nothing
                         Gui.OnShown(Of DejaInputCheck)(Sub(d)
-                                                           listed = d.DataGridView1.Rows.Count
+                                                           listed = (From r As DataGridViewRow In d.DataGridView1.Rows Where Not r.IsNewRow Select CStr(r.Cells(1).Value)).ToArray()
                                                            d.Close()
                                                        End Sub)
                         Gui.Click(f, "Button11_Click")
-                        Assert.True(listed > 0)
+                        Assert.Equal({today}, listed)
                         f.Close()
                     End Sub)
         Finally
