@@ -72,6 +72,9 @@ Public Class DispEnGraph
             Next
         Else
         End If
+        ' No data (the OUT chart of a batter with no outs): the shares are taken of 1, so no slice
+        ' is drawn and the legend shows 0 and 0.00%.
+        If RATE = 0 Then RATE = 1
 
         ' 選手のヒット 率にてGLAF描画
         For C = 0 To iA - 1

@@ -33,9 +33,10 @@ Partial Public Class NewCalculation
             Else
                 Kijun = 0
             End If
-            j = Dasuu(cnt) + Sikyuu(cnt) + Gida(cnt) + Gihi(cnt) + HitByP(cnt)
+            j = Dasuu(cnt) + Sikyuu(cnt) + Gida(cnt) + Gihi(cnt)
+            ' Sikyuu already holds the hit-by-pitches, so they are counted once.
             ' A strict comparison is used, so a player exactly at the threshold is left out.
-            ' With the box unchecked, only players whose five counts sum to zero are dropped.
+            ' With the box unchecked, only players whose four counts sum to zero are dropped.
             If j > Kijun Then
                 DataGridView1.Rows.Add()
                 ' Rows are addressed by ccnt, so the grid must hold no data rows before this
@@ -57,7 +58,7 @@ Partial Public Class NewCalculation
             End If
         Next
         i = ccnt - 1
-        DataGridView1.Sort(New DataSorter(Me))
+        DataGridView1.Sort(New DataSorter(DataGridView1.Columns.Item("data"), AddressOf DataGridView1_SortCompare))
         ' Ranks are written after sorting, so rank 1 is the highest value. Tied values still
         ' get distinct consecutive ranks.
         For cnt = 0 To i
@@ -147,23 +148,6 @@ Partial Public Class NewCalculation
 
     End Sub
 
-    ' Mono's DataGridView.Sort(column, direction) never raises SortCompare (it compares the texts as
-    ' whole numbers): the rows are sorted through the form's own SortCompare handler, descending.
-    Private Class DataSorter
-        Implements IComparer
-        Private ReadOnly Frm As NewCalculation
-
-        Public Sub New(ByVal f As NewCalculation)
-            Frm = f
-        End Sub
-
-        Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
-            Dim e As New DataGridViewSortCompareEventArgs(Frm.DataGridView1.Columns.Item("data"), x.Cells(3).Value, y.Cells(3).Value, x.Index, y.Index)
-            Frm.DataGridView1_SortCompare(Frm.DataGridView1, e)
-            Return -e.SortResult
-        End Function
-    End Class
-
     Private Sub ExcelWrite(ByVal maxRow As Integer)
         Dim objExcel As New Microsoft.Office.Interop.Excel.Application
         Dim objBooks As Microsoft.Office.Interop.Excel.Workbooks = Nothing
@@ -238,4 +222,30 @@ Partial Public Class NewCalculation
 
 #End Region
 
+End Class
+
+' Mono's DataGridView.Sort(column, direction) never raises SortCompare and compares the texts as
+' whole numbers (0.500 and 1.000 stay unsorted): grids are sorted on a column through this comparer
+' instead, descending, by the form's SortCompare handler if given, else as .NET's Sort compares the
+' values (an empty cell below any text, equal values in row order).
+Friend Class DataSorter
+    Implements IComparer
+    Private ReadOnly Col As DataGridViewColumn
+    Private ReadOnly Handler As DataGridViewSortCompareEventHandler
+
+    Public Sub New(ByVal c As DataGridViewColumn, Optional ByVal h As DataGridViewSortCompareEventHandler = Nothing)
+        Col = c
+        Handler = h
+    End Sub
+
+    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
+        Dim e As New DataGridViewSortCompareEventArgs(Col, x.Cells(Col.Index).Value, y.Cells(Col.Index).Value, x.Index, y.Index)
+        If Handler IsNot Nothing Then
+            Handler(Col.DataGridView, e)
+        Else
+            e.SortResult = Comparer.Default.Compare(e.CellValue1, e.CellValue2)
+            If e.SortResult = 0 Then Return x.Index - y.Index
+        End If
+        Return -e.SortResult
+    End Function
 End Class

@@ -72,15 +72,15 @@ Partial Public Class PersonalData
         XH2 = lAB + Val(bb_t.Text) + Val(sf_t.Text)
         ' XH2 is the batting average and XAV is slugging, so this box shows slugging minus average.
         ' Example: 0.528 − 0.300 = 0.228.
-        XH2 = Val(h_t.Text) / lAB
-        XAV = TblSu / lAB
         If lAB > 0 Then
+            XH2 = Val(h_t.Text) / lAB
+            XAV = TblSu / lAB
             iso_t.Text = Format(XAV - XH2, "0.000")   'ISO
         End If
 
         ' (TB − H + BB + SB − CS) / AB. Example: 138 / 400 = 0.345.
-        XD = (TblSu - Val(h_t.Text) + Val(bb_t.Text) + Val(sb_t.Text) - Val(cs_t.Text)) / lAB
         If lAB > 0 Then
+            XD = (TblSu - Val(h_t.Text) + Val(bb_t.Text) + Val(sb_t.Text) - Val(cs_t.Text)) / lAB
             sec_t.Text = Format((XD), "0.000")            'SEC
         End If
 
@@ -147,17 +147,17 @@ Partial Public Class PersonalData
         gk3_t.Text = GK3
         gkc_t.Text = GKC
         gkp_t.Text = GKP
-        ' Totals of the fields shown above, and each total's rate per at-bat.
+        ' Totals of the fields shown above, and each total's rate per at-bat (blank with no at-bats).
         XD = CDec(GK1 + GK2 + GK3 + GKS + GKP + GKC)
         gkt_t.Text = XD
-        gkr_t.Text = Format(XD / lAB, "0.000")
+        If lAB > 0 Then gkr_t.Text = Format(XD / lAB, "0.000")
 
         fkr_t.Text = FKR
         fkc_t.Text = FKC
         fkl_t.Text = FKL
         XD = CDec(FKR + FKL + FKC)
         fkt_t.Text = XD
-        fkra_t.Text = Format(XD / lAB, "0.000")
+        If lAB > 0 Then fkra_t.Text = Format(XD / lAB, "0.000")
 
         pk1_t.Text = PK1
         pk2_t.Text = PK2
@@ -167,7 +167,7 @@ Partial Public Class PersonalData
         pkp_t.Text = PKP
         XD = CDec(PK1 + PK2 + PK3 + PKS + PKC + PKP)
         pkt_t.Text = XD
-        pkr_t.Text = Format(XD / lAB, "0.000")
+        If lAB > 0 Then pkr_t.Text = Format(XD / lAB, "0.000")
 
         sw_t.Text = SWI
         lok_t.Text = LOK

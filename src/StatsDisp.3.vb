@@ -473,7 +473,7 @@ Partial Public Class StatsDisp
         Next
         tmpInt = i - 1      'MAXｶｳﾝﾄｾｯﾄ
         ' Ranks in column 0 are written after the sort, so numbering follows the displayed order.
-        DataGridView1.Sort(DataGridView1.Columns("BA"), System.ComponentModel.ListSortDirection.Descending)
+        DataGridView1.Sort(New DataSorter(DataGridView1.Columns("BA")))
         For j = 0 To tmpInt
             DataGridView1.Item(0, j).Value = j + 1
         Next

@@ -209,8 +209,8 @@ Partial Public Class StatsDisp
                 End If
 
                 If Dsuu > 0 Then
-                    p1 = Hit + Sik + HitB - Tsi - Dbp
-                    p2 = Hit + Nrd + Snd * 2 + Hrd * 3 + 0.26 * (Sik + HitB) + 0.53 * (Gd + Gh) + 0.64 * Rtc - 0.03 * Ssn
+                    p1 = Hit + Sik - Tsi - Dbp
+                    p2 = Hit + Nrd + Snd * 2 + Hrd * 3 + 0.26 * Sik + 0.53 * (Gd + Gh) + 0.64 * Rtc - 0.03 * Ssn
                     ' Worked example: PA 100, p1 30 and p2 50 give (30 + 240) * (50 + 300) / 900 -
                     ' 90 = 15.00.
                     p3 = (p1 + 2.4 * PA) * (p2 + PA * 3) / (PA * 9) - 0.9 * PA
@@ -222,7 +222,8 @@ Partial Public Class StatsDisp
                     ' guard, so p3 is always set before it is scaled by 27 and divided by p2.
                     p1 = p3 * 27
                     p2 = Dsuu - Hit + Gh + Gd + Tsi + Dbp
-                    DataGridView1.Item(18, Pos).Value = Format(p1 / p2, "0.00")
+                    ' Left blank when the outs are 0 (3 for 3).
+                    If p2 > 0 Then DataGridView1.Item(18, Pos).Value = Format(p1 / p2, "0.00")
                 End If
 
                 ' The 00.00 format pads to two integer digits, so PA 450 and Ssn 90 show 05.00.
@@ -503,7 +504,7 @@ Partial Public Class StatsDisp
 
         ' The cells hold text from Format, so the sort compares strings. The fixed 0.000 form
         ' keeps that in numeric order for ratios below 10. Rows with R_AB 0 have an empty cell.
-        DataGridView1.Sort(DataGridView1.Columns.Item("RPBA"), System.ComponentModel.ListSortDirection.Descending)
+        DataGridView1.Sort(New DataSorter(DataGridView1.Columns.Item("RPBA")))
         Nigata = RowsCount - 1
 
         For n As Integer = 0 To Nigata

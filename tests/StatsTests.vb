@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 
 Public Class StatsTests
@@ -24,6 +25,16 @@ Public Class StatsTests
         "Seattle Mariners|Ichiro Suzuki|ゴロ|アウト|２ｎｄ|0|0|0|0|0|0|右翼",
         "Atlanta Braves|Chipper Jones|ゴロ|併殺|３ｒｄ|0|0|0|0|0|0|３塁",
         "Seattle Mariners|Ichiro Suzuki|犠飛|アウト|中堅|0|0|1|0|0|1|右翼"}
+    ' The Yankees: W walks (no at-bat, no out), H and J go 1 for 2, F 3 for 3 (no out)
+    Private Shared ReadOnly Game3 As String() = {
+        "New York Yankees|W Walker|四球|出塁||0|0|0|0|0|0|左翼",
+        "New York Yankees|H Half|ゴロ|安打|三遊間|0|0|0|0|0|0|２塁",
+        "New York Yankees|J Half|ゴロ|安打|中堅|0|0|0|0|0|0|遊撃",
+        "New York Yankees|F Full|ゴロ|安打|右翼|0|0|0|0|0|0|１塁",
+        "New York Yankees|H Half|フライ|アウト|左翼|0|0|0|0|0|0|２塁",
+        "New York Yankees|J Half|フライ|アウト|中堅|0|0|0|0|0|0|遊撃",
+        "New York Yankees|F Full|ゴロ|安打|右翼|0|0|0|0|0|0|１塁",
+        "New York Yankees|F Full|ライナー|安打|中堅|0|0|0|0|0|0|１塁"}
 
     ' The program's own SqlClient (the stand-in), which the test project also sees from System.Data
     Private Shared Function Sql(ByVal name As String, ByVal ParamArray args() As Object) As Object
@@ -81,6 +92,15 @@ Public Class StatsTests
         SaveGame("2011/04/01", "1", "Texas Rangers", "Seattle Mariners", 1, 3, Game1)
         SaveGame("2011/04/02", "1", "Seattle Mariners", "Atlanta Braves", 2, 0, Game2)
     End Sub
+
+    Private Shared Function OpenYankees() As StatsDisp
+        TwoGames()
+        SaveGame("2011/04/03", "1", "New York Yankees", "Seattle Mariners", 0, 0, Game3)
+        Dim f = OpenStats()
+        Gui.Click(f, "RegBatCount_Click")
+        f.Team_cmb.SelectedIndex = f.Team_cmb.Items.IndexOf("NYY")
+        Return f
+    End Function
 
     Private Shared Function OpenStats() As StatsDisp
         Dim f As New StatsDisp
@@ -158,6 +178,8 @@ Public Class StatsTests
                     Assert.Equal({"7", "0", "2", "1", "1"}, {c(3), c(4), c(5), c(6), c(7)}) 'TB, DP, XBH, HBP, BB
                     Assert.Equal("0.800", c(15)) 'ISOP = SLG - BA
                     Assert.Equal("1.400", c(16)) 'SecA = (TB - H + BB + SB - CS) / AB
+                    ' RC: A = H + BB - CS - DP = 5, B = TB + 0.26 BB + 0.53 SF + 0.64 SB - 0.03 SO = 8.66 (BB holds the HBP)
+                    Assert.Equal({"3.78", "34.00"}, {c(17), c(18)}) '(A + 2.4 PA)(B + 3 PA) / 9 PA - 0.9 PA; RC × 27 / 3 outs
                     f.Close()
                 End Sub)
     End Sub
@@ -189,6 +211,46 @@ Public Class StatsTests
                     Assert.Equal("2011/04/02|ATL|勝|4|2|1|1|0|0|1|2|0|0|1|0|0.500", log(1))
                     Assert.Equal("2011/04/01|TEX|勝|4|3|2|2|1|0|0|1|1|0|1|1|0.667", log(2))
                     Assert.Equal("|合計||8|5|3|3|1|0|1|3|1|0|2|1|0.600", log(11))
+                    f.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ListsRankByTheRatios()
+        Gui.Run(Sub()
+                    Dim f = OpenYankees()
+                    Assert.Equal("F Full,H Half,J Half,W Walker", Batters(f)) '打率 1.000 .500 .500, none
+                    Gui.Click(f, "Button4_Click")
+                    Assert.Equal("F Full,H Half,J Half,W Walker", Batters(f)) '右投
+                    f.Close()
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoAtBatsOrOutsLeaveTheirRatiosBlank()
+        Gui.Run(Sub()
+                    Dim f = OpenYankees()
+                    Gui.Click(f, "Button3_Click")
+                    ' view 2: F's outs are 0, so RC/27 stays blank and the row fills
+                    Dim full = Lines(f.DataGridView1).First(Function(l) l.Contains("F Full")).Split("|"c)
+                    Assert.Equal({"", "0.700"}, {full(18), full(23)}) 'RC/27, GPA
+                    Gui.Click(f, "Button4_Click") 'saves the totals
+                    Dim p As New PersonalData
+                    p.PersonalPlayerName = "W Walker"
+                    p.PersonalPlayerID = TestDb.Scalar("SELECT ＩＤ FROM 成績集計マスタ WHERE Player = @p0", "W Walker").ToString
+                    p.Show()
+                    ' W has no at-bat: ISO, SecA and the ゴロ, フライ, ポップ rates stay blank, the rest fills
+                    Assert.Equal("New York Yankees|1|1.000||||||0", String.Join("|", From b In {p.Team_t, p.ac_t, p.ob_t, p.iso_t, p.sec_t, p.gkr_t, p.fkra_t, p.pkr_t, p.hle_t} Select b.Text))
+                    Dim painted As List(Of Integer) = Nothing
+                    Gui.OnShown(Of DispEnGraph)(Sub(g)
+                                                    Dim bmp As New Bitmap(g.Width, g.Height)
+                                                    g.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
+                                                    painted = (From x In Enumerable.Range(0, bmp.Width), y In Enumerable.Range(0, bmp.Height) Select bmp.GetPixel(x, y).ToArgb()).Distinct().ToList()
+                                                    g.Close()
+                                                End Sub)
+                    Gui.Click(p, "Button16_Click") 'no outs
+                    Assert.All({Color.Red, Color.PaleGreen, Color.Yellow, Color.Lime}, Sub(c) Assert.Contains(c.ToArgb(), painted)) 'the legend's colour boxes
+                    p.Close()
                     f.Close()
                 End Sub)
     End Sub
