@@ -11,13 +11,8 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.SqlClient
 
     Public NotInheritable Class SqlConnection
-        Implements IDisposable
-
         Friend Inner As SqliteConnection
         Public Property ConnectionString As String
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(ByVal connectionString As String)
             Me.ConnectionString = connectionString
@@ -41,10 +36,6 @@ Namespace Global.System.Data.SqlClient
         Public Sub Close()
             If Inner IsNot Nothing Then Inner.Dispose()
             Inner = Nothing
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
     End Class
 
@@ -70,13 +61,6 @@ Namespace Global.System.Data.SqlClient
         Public Property CommandText As String
         Public Property Connection As SqlConnection
         Public ReadOnly Parameters As New SqlParameterCollection
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal cmdText As String)
-            CommandText = cmdText
-        End Sub
 
         Public Sub New(ByVal cmdText As String, ByVal connection As SqlConnection)
             CommandText = cmdText
@@ -158,8 +142,6 @@ Namespace Global.System.Data.SqlClient
     End Class
 
     Public NotInheritable Class SqlDataReader
-        Implements IDisposable
-
         Private ReadOnly Inner As SqliteDataReader
 
         Friend Sub New(ByVal reader As SqliteDataReader)
@@ -170,36 +152,11 @@ Namespace Global.System.Data.SqlClient
             Return Inner.Read()
         End Function
 
-        Public ReadOnly Property HasRows As Boolean
-            Get
-                Return Inner.HasRows
-            End Get
-        End Property
-
-        Public ReadOnly Property FieldCount As Integer
-            Get
-                Return Inner.FieldCount
-            End Get
-        End Property
-
         Default Public ReadOnly Property Item(ByVal i As Integer) As Object
             Get
                 Return GetValue(i)
             End Get
         End Property
-
-        Default Public ReadOnly Property Item(ByVal name As String) As Object
-            Get
-                Return GetValue(GetOrdinal(name))
-            End Get
-        End Property
-
-        Public Function GetOrdinal(ByVal name As String) As Integer
-            For i As Integer = 0 To Inner.FieldCount - 1
-                If String.Equals(Inner.GetName(i), name, StringComparison.OrdinalIgnoreCase) Then Return i
-            Next
-            Throw New IndexOutOfRangeException(name)
-        End Function
 
         ' SQL Server gives an int column's value as Integer; SQLite computes in 64 bits.
         Public Function GetValue(ByVal i As Integer) As Object
@@ -208,24 +165,8 @@ Namespace Global.System.Data.SqlClient
             Return v
         End Function
 
-        Public Function GetInt32(ByVal i As Integer) As Integer
-            Return CInt(Inner.GetValue(i))
-        End Function
-
-        Public Function GetString(ByVal i As Integer) As String
-            Return CStr(Inner.GetValue(i))
-        End Function
-
-        Public Function IsDBNull(ByVal i As Integer) As Boolean
-            Return Inner.IsDBNull(i)
-        End Function
-
         Public Sub Close()
             Inner.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Inner.Dispose()
         End Sub
     End Class
 
