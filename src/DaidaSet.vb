@@ -42,14 +42,11 @@ Public Class DaidaSet
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim papa As Object = Me.Owner
 
-        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
         PN = DataGridView1.CurrentRow.Cells(0).Value
         DF = DataGridView1.CurrentRow.Cells(1).Value
         '呼出し元の画面に代打選手名・守備を返す
-        If papa IsNot Nothing Then
-            papa.Daida_N = PN
-            papa.Daida_D = DF
-        End If
+        papa.Daida_N = PN
+        papa.Daida_D = DF
         Me.Close()
     End Sub
 

@@ -37,12 +37,10 @@ Public Class LineupSet
         dr = cmd.ExecuteReader()
         While dr.Read()
             i = gNVL(dr(0), 0) - 1
-            If i >= 0 And i <= 8 Then
-                atoLine(i) = gNVL(dr(1), "")
-                atoDefs(i) = EJhenkanB(gNVL(dr(2), ""))
-                Players(i).Text = atoLine(i)
-                Defs(i).Text = atoDefs(i)
-            End If
+            atoLine(i) = gNVL(dr(1), "")
+            atoDefs(i) = EJhenkanB(gNVL(dr(2), ""))
+            Players(i).Text = atoLine(i)
+            Defs(i).Text = atoDefs(i)
         End While
         cn.Close()
     End Sub
@@ -51,13 +49,6 @@ Public Class LineupSet
         Dim cn As New SqlConnection(gConnection)
         Dim cmd As SqlCommand
         Dim i As Integer
-
-        For i = 0 To 8
-            If Players(i).Text = "" Or JEhenkanB(Defs(i).Text) = "" Then
-                MsgBox(i + 1 & "番の選手・守備を設定してください。")
-                Exit Sub
-            End If
-        Next
 
         cn.Open()
         cmd = New SqlCommand("DELETE FROM [" & Replace(LineupFN, "]", "]]") & "]", cn)
