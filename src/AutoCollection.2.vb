@@ -9,8 +9,6 @@ Partial Public Class AutoCollection
 
     ' 機能 : 得た情報のスコアボード準備
 
-    ' (1) 今日の試合一覧データをとるためのサイト
-
     ' 該当する試合の一覧を取りだす
     Private Sub AutoCollection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' 球場の取得

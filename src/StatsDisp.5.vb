@@ -6,9 +6,6 @@ Partial Public Class StatsDisp
 
     'Table 01
     'Table02
-    ''' <summary>
-    ''' Team(n)(0) is the team key used for filtering, the threshold and the short name.
-    ''' </summary>
 
 
     '打者データ Table21
