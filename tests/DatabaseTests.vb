@@ -51,7 +51,7 @@ Public Class DatabaseTests
                         Gui.Click(f, "Button2_Click")
                         Assert.Equal(second, settings.NowDB)
 
-                        f.TextBox12.Text = "0123456789abcdef"
+                        f.TextBox12.Text = "abcdefgh"
                         Gui.Click(f, "Button3_Click")
                         Assert.Equal("", f.TextBox12.Text)
                         Assert.Equal("未登録", f.Label5.Text)

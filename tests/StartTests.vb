@@ -15,7 +15,7 @@ Public Class StartTests
                     Assert.False(menu.Input_b.Enabled)
                     Assert.False(menu.Stats_b.Enabled)
                     Assert.False(menu.Stadium_b.Enabled)
-                    Assert.NotEqual("", menu.Label2.Text)
+                    Assert.Equal("試用期間は終了しました", menu.Label2.Text)
                     menu.Close()
                 End Sub)
     End Sub

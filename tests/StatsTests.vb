@@ -118,7 +118,7 @@ Public Class StatsTests
                     f.League_cmb.SelectedIndex = 2
                     Assert.Equal("Chipper Jones", Batters(f))
                     f.League_cmb.SelectedIndex = 1
-                    Assert.DoesNotContain("Chipper Jones", Batters(f))
+                    Assert.Equal({"Ichiro Suzuki", "Justin Smoak", "Michael Young"}, Batters(f).Split(","c).OrderBy(Function(x) x))
                     f.Team_cmb.SelectedIndex = f.Team_cmb.Items.IndexOf("SEA")
                     Assert.Equal({"Ichiro Suzuki", "Justin Smoak"}, Batters(f).Split(","c).OrderBy(Function(x) x))
                     Gui.OnShown(Of TeamSelect)(Sub(t) Gui.Click(t, "Braves_Click"))

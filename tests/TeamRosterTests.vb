@@ -52,27 +52,6 @@ Public Class TeamRosterTests
                                                     "30|Ike Irons|RF|B|R|0", "33|Sam Stone|SP|R|R|0", "48|Tom Tate|RP|L|L|0"}
 
     <Fact>
-    Public Sub RosterPageIsReadAndRegisteredAsTheTeamTable()
-        Dim web = Site()
-        Try
-            Gui.Run(Sub()
-                        TestDb.Fresh()
-                        Dim t As New TeamMasterEdit With {.MasterFN = "BOSMaster"}
-                        t.Show()
-                        Dim a = OpenRoster(t)
-                        Gui.Click(a, "Button1_Click")
-                        Assert.Equal(8, a.DataGridView1.Rows.Count)
-                        Assert.Equal({"33", "Sam Stone", "先発", "右打ち", "右投げ"}, Enumerable.Range(0, 5).Select(Function(c) CStr(a.DataGridView1(c, 0).Value)))
-                        Assert.Equal({"30", "Ike Irons", "右翼手", "両打ち", "右投げ"}, Enumerable.Range(0, 5).Select(Function(c) CStr(a.DataGridView1(c, 6).Value)))
-                        Gui.Click(a, "Button2_Click")
-                        Assert.Equal(Expected, Table())
-                    End Sub)
-        Finally
-            web.Stop()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub OnlyARosterPageIsReadAndAnExistingTableIsReplacedOnlyWhenConfirmed()
         Dim web = Site()
         Try
@@ -91,6 +70,9 @@ Public Class TeamRosterTests
                         a.Close()
                         a = OpenRoster(t)
                         Gui.Click(a, "Button1_Click")
+                        Assert.Equal(8, a.DataGridView1.Rows.Count)
+                        Assert.Equal({"33", "Sam Stone", "先発", "右打ち", "右投げ"}, Enumerable.Range(0, 5).Select(Function(c) CStr(a.DataGridView1(c, 0).Value)))
+                        Assert.Equal({"30", "Ike Irons", "右翼手", "両打ち", "右投げ"}, Enumerable.Range(0, 5).Select(Function(c) CStr(a.DataGridView1(c, 6).Value)))
                         Gui.Click(a, "Button2_Click")
                         TestDb.Scalar("UPDATE BOSMaster SET Position = 'P' WHERE NO = 33")
                         ' the team's table exists: No keeps it, Yes replaces it
