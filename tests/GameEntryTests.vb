@@ -76,6 +76,18 @@ Public Class GameEntryTests
         Return l
     End Function
 
+    ' A pinch runner for the runner on first, picked in DaisouSet (side: Saki or Ato)
+    Private Shared Sub PinchRun(ByVal f As InputData, ByVal side As String, ByVal runner As String)
+        Dim cmb = If(side = "Saki", f.SakiPR_cmb, f.AtoPR_cmb)
+        cmb.Text = "１塁"
+        Gui.OnShown(Of DaisouSet)(Sub(d)
+                                      PickRow(d.DataGridView1, 1, runner)
+                                      Gui.Click(d, "FirstButton_Click")
+                                      Gui.Click(d, "Button5_Click")
+                                  End Sub)
+        Gui.Click(f, side & "Pinch_Click")
+    End Sub
+
     Private Shared Sub PickRow(ByVal g As DataGridView, ByVal col As Integer, ByVal name As String)
         For Each row As DataGridViewRow In g.Rows
             If CStr(row.Cells(col).Value) = name Then g.CurrentCell = row.Cells(col) : Return
@@ -181,13 +193,7 @@ Public Class GameEntryTests
                     Assert.Equal("(代)RedPH", f.Batter.Text)
                     Assert.Equal("(代)RedPH", f.SakiLine_cmb.Items(1))
 
-                    f.SakiPR_cmb.Text = "１塁"
-                    Gui.OnShown(Of DaisouSet)(Sub(d)
-                                                  PickRow(d.DataGridView1, 1, "RedPR")
-                                                  Gui.Click(d, "FirstButton_Click")
-                                                  Gui.Click(d, "Button5_Click")
-                                              End Sub)
-                    Gui.Click(f, "SakiPinch_Click")
+                    PinchRun(f, "Saki", "RedPR")
                     Assert.Equal("(代)RedPR", f.SakiLine_cmb.Items(0))
                     Assert.Equal("(代)RedPR", Cell(f.DataGridView1, 4, 1))
 
@@ -195,13 +201,7 @@ Public Class GameEntryTests
                     Play(f, "見逃し", "三振", "")
                     Play(f, "見逃し", "三振", "")                              'side change
                     Play(f, "ゴロ", "安打")                                     'Blue1 on first
-                    f.AtoPR_cmb.Text = "１塁"
-                    Gui.OnShown(Of DaisouSet)(Sub(d)
-                                                  PickRow(d.DataGridView1, 1, "BluePR")
-                                                  Gui.Click(d, "FirstButton_Click")
-                                                  Gui.Click(d, "Button5_Click")
-                                              End Sub)
-                    Gui.Click(f, "AtoPinch_Click")
+                    PinchRun(f, "Ato", "BluePR")
                     Assert.Equal("(代)BluePR", f.AtoLine_cmb.Items(0))
 
                     Gui.OnShown(Of DefensChange)(Sub(d)
@@ -347,13 +347,7 @@ Public Class GameEntryTests
                     Dim f = NewGame()
                     Play(f, "ゴロ", "安打")                                     'Red1 on first
                     Play(f, "見逃し", "三振", "")                               'Red2 out 1
-                    f.SakiPR_cmb.Text = "１塁"
-                    Gui.OnShown(Of DaisouSet)(Sub(d)
-                                                  PickRow(d.DataGridView1, 1, "RedPR")
-                                                  Gui.Click(d, "FirstButton_Click")
-                                                  Gui.Click(d, "Button5_Click")
-                                              End Sub)
-                    Gui.Click(f, "SakiPinch_Click")                            'runs for Red1, not the latest batter
+                    PinchRun(f, "Saki", "RedPR")                            'runs for Red1, not the latest batter
                     Gui.Click(f, "Button4_Click")
                     Assert.Equal("(代)RedPR 0 0 0 0 0 0 0", Box(f)(1))
                     Gui.Click(f, "Button1_Click")
