@@ -91,8 +91,8 @@ Partial Public Class PersonalData
         XH2 = XH2 + (Val(sg_t.Text) + Val(sf_t.Text) + Val(sb_t.Text)) * 0.53
         XH2 = XH2 + Val(sb_t.Text) * 0.64 - Val(so_t.Text) * 0.03
         ' Runs created = (A + 2.4C)(B + 3C) / 9C − 0.9C, where A is XD, B is XH2 and C is plate
-        ' appearances. XAV is read again by the RC/27 step.
-        XAV = (XD + 2.4 * Total) * (XH2 + Total * 3) / (Total * 9) - 0.9 * Total
+        ' appearances, computed only with at-bats (as RC is shown). XAV is read again by the RC/27 step.
+        If lAB > 0 Then XAV = (XD + 2.4 * Total) * (XH2 + Total * 3) / (Total * 9) - 0.9 * Total
         If lAB > 0 Then rc_t.Text = Format(XAV, "0.00")            'RC
 
         If lAB > 0 Then

@@ -25,7 +25,7 @@ Public Class StatsTests
         "Seattle Mariners|Ichiro Suzuki|ゴロ|アウト|２ｎｄ|0|0|0|0|0|0|右翼",
         "Atlanta Braves|Chipper Jones|ゴロ|併殺|３ｒｄ|0|0|0|0|0|0|３塁",
         "Seattle Mariners|Ichiro Suzuki|犠飛|アウト|中堅|0|0|1|0|0|1|右翼"}
-    ' The Yankees: W walks (no at-bat, no out), H and J go 1 for 2, F 3 for 3 (no out)
+    ' The Yankees: W walks (no at-bat, no out), H and J go 1 for 2, F 3 for 3 (no out), S only bunts
     Private Shared ReadOnly Game3 As String() = {
         "New York Yankees|W Walker|四球|出塁||0|0|0|0|0|0|左翼",
         "New York Yankees|H Half|ゴロ|安打|三遊間|0|0|0|0|0|0|２塁",
@@ -34,7 +34,8 @@ Public Class StatsTests
         "New York Yankees|H Half|フライ|アウト|左翼|0|0|0|0|0|0|２塁",
         "New York Yankees|J Half|フライ|アウト|中堅|0|0|0|0|0|0|遊撃",
         "New York Yankees|F Full|ゴロ|安打|右翼|0|0|0|0|0|0|１塁",
-        "New York Yankees|F Full|ライナー|安打|中堅|0|0|0|0|0|0|１塁"}
+        "New York Yankees|F Full|ライナー|安打|中堅|0|0|0|0|0|0|１塁",
+        "New York Yankees|S Sac|犠打|アウト|投手|0|0|0|0|0|0|投手"}
 
     ' The program's own SqlClient (the stand-in), which the test project also sees from System.Data
     Private Shared Function Sql(ByVal name As String, ByVal ParamArray args() As Object) As Object
@@ -223,9 +224,9 @@ Public Class StatsTests
     Public Sub ListsRankByTheRatios()
         Gui.Run(Sub()
                     Dim f = OpenYankees()
-                    Assert.Equal("F Full,H Half,J Half,W Walker", Batters(f)) '打率 1.000 .500 .500, none
+                    Assert.Equal("F Full,H Half,J Half,W Walker,S Sac", Batters(f)) '打率 1.000 .500 .500, none
                     Gui.Click(f, "Button4_Click")
-                    Assert.Equal("F Full,H Half,J Half,W Walker", Batters(f)) '右投
+                    Assert.Equal("F Full,H Half,J Half,W Walker,S Sac", Batters(f)) '右投
                     f.Close()
                 End Sub)
     End Sub
@@ -238,7 +239,16 @@ Public Class StatsTests
                     ' view 2: F's outs are 0, so RC/27 stays blank and the row fills
                     Dim full = Lines(f.DataGridView1).First(Function(l) l.Contains("F Full")).Split("|"c)
                     Assert.Equal({"", "0.700"}, {full(18), full(23)}) 'RC/27, GPA
-                    Gui.Click(f, "Button4_Click") 'saves the totals
+                    ' S's one plate appearance is a sacrifice: no period rows are saved for him, his sheet opens
+                    Dim sac As String() = Nothing, log As List(Of String) = Nothing
+                    Gui.OnShown(Of PersonalData)(Sub(d)
+                                                     sac = (From b In {d.ac_t, d.ab_t, d.rc_t, d.ob_t, d.gkt_t} Select b.Text).ToArray()
+                                                     log = Lines(d.DataGridView2)
+                                                     d.Close()
+                                                 End Sub)
+                    Gui.Click(f, "DataGridView1_CellContentClick", New DataGridViewCellEventArgs(1, Lines(f.DataGridView1).FindIndex(Function(l) l.Contains("S Sac")))) 'saves the totals
+                    Assert.Equal({"0", "0", "", "", "0"}, sac)
+                    Assert.StartsWith("|合計||1|0|", log.Last())
                     Dim p As New PersonalData
                     p.PersonalPlayerName = "W Walker"
                     p.PersonalPlayerID = TestDb.Scalar("SELECT ＩＤ FROM 成績集計マスタ WHERE Player = @p0", "W Walker").ToString
