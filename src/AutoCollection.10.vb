@@ -23,6 +23,7 @@ Partial Public Class AutoCollection
         Dim cNew As SqlCommand
         Dim cNew2 As SqlCommand
         Dim yConnection As SqlConnection
+        Dim tran As SqlTransaction = Nothing
         Dim rMax As SqlDataReader
 
         Dim sBallpark As String
@@ -124,7 +125,7 @@ Partial Public Class AutoCollection
         If sCheck <> "" Then
             gMsg = MsgBox(sCheck & "このゲームは既に入力済です。？" & vbCr & "本当に保存しますか？", MsgBoxStyle.YesNo)
             If gMsg = MsgBoxResult.Yes Then
-                If sCheck = GameName.Text Then
+                If StrComp(sCheck, GameName.Text, CompareMethod.Text) = 0 Then
                     MsgBox("試合IDを変更してください。")
                     Exit Sub
                 End If
@@ -138,6 +139,7 @@ Partial Public Class AutoCollection
         End If
 
         yConnection.Open()
+        tran = yConnection.BeginTransaction()
 
         ckkk = "DataSave"
 
@@ -182,7 +184,7 @@ Partial Public Class AutoCollection
             sUpdate = sUpdate & ",@Fielding"
 
             sUpdate = sUpdate & ",'" & CheckQuot(CStr(DataGridView2(18, i).Value)) & "')"
-            cNew = New SqlCommand(sUpdate, yConnection)
+            cNew = New SqlCommand(sUpdate, yConnection, tran)
             cNew.Parameters.AddWithValue("@Date", sY)
             cNew.Parameters.AddWithValue("@Ballpark", sBallpark)
             cNew.Parameters.AddWithValue("@GameName", GameName.Text)
@@ -216,7 +218,7 @@ Partial Public Class AutoCollection
         sUpdate = sUpdate & "," & (NewGameID + 1).ToString
         sUpdate = sUpdate & "," & (NewGameID + DataCounts).ToString & ")"      '終了ID
 
-        cNew2 = New SqlCommand(sUpdate, yConnection)
+        cNew2 = New SqlCommand(sUpdate, yConnection, tran)
         cNew2.Parameters.AddWithValue("@Date", sY)
         cNew2.Parameters.AddWithValue("@GameName", GameName.Text)
         cNew2.Parameters.AddWithValue("@Ballpark", sBallpark)
@@ -226,6 +228,8 @@ Partial Public Class AutoCollection
         cNew2.Parameters.AddWithValue("@SakiTen", sakiTen(SelectGameIndex).ToString)
         cNew2.Parameters.AddWithValue("@AtoTen", atoTen(SelectGameIndex).ToString)
         cNew2.ExecuteNonQuery()
+        tran.Commit()
+        tran = Nothing
 
         yConnection.Close()
         If AutoSaveMode = False Then
@@ -245,7 +249,11 @@ Partial Public Class AutoCollection
         Exit Sub
 
 Err1:
-        MsgBox(Err.ToString & ckkk)
+        If Not tran Is Nothing AndAlso Not tran.Connection Is Nothing Then
+            tran.Rollback()
+        End If
+        yConnection.Close()
+        MsgBox(Err.Description & ckkk)
         On Error GoTo 0
 
     End Sub

@@ -273,8 +273,8 @@ Public Class PlayersMaster
         Exit Sub
 
 CatchErr:
+        MsgBox(Err.Description)
         On Error GoTo 0
-        MsgBox(Err.ToString)
         SysConnection.Close()
 
     End Sub

@@ -1,5 +1,5 @@
 ' Stand-in for SQL Server's System.Data.SqlClient (SqlConnection, SqlCommand, SqlDataReader,
-' SqlDataAdapter and the parameter collection): no SQL Server runs here, so the work is handed on
+' SqlDataAdapter, SqlTransaction and the parameter collection): no SQL Server runs here, so the work is handed on
 ' to SQLite through Mono.Data.Sqlite. The connection string's AttachDbFilename names the database
 ' file, a SQLite file in the .mdf's role. The stand-in does the server's part for the T-SQL the
 ' program sends (see Translate) and SQL Server's implicit conversion of text written to int columns.
@@ -37,6 +37,31 @@ Namespace Global.System.Data.SqlClient
             If Inner IsNot Nothing Then Inner.Dispose()
             Inner = Nothing
         End Sub
+
+        Public Function BeginTransaction() As SqlTransaction
+            Return New SqlTransaction(Me, Inner.BeginTransaction())
+        End Function
+    End Class
+
+    ' Closing the connection before Commit rolls the work back, as on the server.
+    Public NotInheritable Class SqlTransaction
+        Private ReadOnly Inner As SqliteTransaction
+        Public Property Connection As SqlConnection
+
+        Friend Sub New(ByVal connection As SqlConnection, ByVal transaction As SqliteTransaction)
+            Me.Connection = connection
+            Inner = transaction
+        End Sub
+
+        Public Sub Commit()
+            Inner.Commit()
+            Connection = Nothing
+        End Sub
+
+        Public Sub Rollback()
+            Inner.Rollback()
+            Connection = Nothing
+        End Sub
     End Class
 
     Public NotInheritable Class SqlParameterCollection
@@ -60,11 +85,17 @@ Namespace Global.System.Data.SqlClient
 
         Public Property CommandText As String
         Public Property Connection As SqlConnection
+        Public Property Transaction As SqlTransaction
         Public ReadOnly Parameters As New SqlParameterCollection
 
         Public Sub New(ByVal cmdText As String, ByVal connection As SqlConnection)
             CommandText = cmdText
             Me.Connection = connection
+        End Sub
+
+        Public Sub New(ByVal cmdText As String, ByVal connection As SqlConnection, ByVal transaction As SqlTransaction)
+            Me.New(cmdText, connection)
+            Me.Transaction = transaction
         End Sub
 
         Friend Function Prepare() As SqliteCommand
