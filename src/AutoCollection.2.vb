@@ -153,16 +153,15 @@ Partial Public Class AutoCollection
 
         ip = 1
         i = 0
-        ' This gives slots 0 to 21, all Nothing, and Nothing compares equal to "". That lets the
-        ' loops over 0 to 20 stop at the first unused slot.
-        ReDim sakiTeam(21)
-
         ' 未完了の場合は実行しない
         If PROGRESS = "COMPLETE" Then
             PROGRESS = "BUSY"
         Else
             Exit Sub
         End If
+        ' This gives slots 0 to 21, all Nothing, and Nothing compares equal to "". That lets the
+        ' loops over 0 to 20 stop at the first unused slot.
+        ReDim sakiTeam(21)
         SelectGameIndex = -1
         SelectGameCount = 0
 
@@ -232,6 +231,11 @@ Partial Public Class AutoCollection
                     If pos = 0 Then
                         ret = False
                     End If
+                    Dim nx As Integer
+                    nx = InStr(ip, wHtml, "teamLine", CompareMethod.Binary)
+                    If nx > 0 And pos > nx Then
+                        ret = False
+                    End If
                     If j < db2 And j > 0 Then
                         ret = False
                     End If
@@ -281,7 +285,7 @@ Partial Public Class AutoCollection
 
     Private Sub MakeGrid()
         ' Set properties of each column
-        If DataGridView1.Rows.Count > 1 Then
+        If DataGridView1.Columns.Count > 0 Then
             ' Rows are removed from the end so the remaining indexes stay valid.
             For i As Integer = DataGridView1.Rows.Count - 2 To 0 Step -1
                 DataGridView1.Rows.RemoveAt(i)

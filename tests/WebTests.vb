@@ -181,6 +181,7 @@ Public Class WebTests
                         f.Show()
                         WaitPage(f.WebBrowser1)
                         Gui.Click(f, "Button3_Click")
+                        Gui.Click(f, "Button3_Click")                 'a second press while busy keeps the games
                         ' the postponed game is not listed
                         Assert.Equal(2, f.DataGridView1.Rows.Count)
                         Assert.Equal({"Boston", "NY Yankees", "3", "0"}, Enumerable.Range(1, 4).Select(Function(c) CStr(f.DataGridView1(c, 0).Value)))
