@@ -29,6 +29,7 @@ Partial Public Class AutoCollection
 
         AnalyzeSeconSentence = True
         pStart = 1
+        lnEnd = Len(rTest(Ln))
         ' The search starts at position 2. The result is False only when no comma follows. A
         ' period before the first comma ends the first sentence there instead.
         pos1 = InStr(pStart + 1, rTest(Ln), ",")
@@ -213,6 +214,8 @@ Partial Public Class AutoCollection
         ' In each block the lead runner is settled before the runner from first is moved.
         If InStr(rTest(Ln), "caught stealing home") Then '盗塁刺
             If InStr(rTest(Ln), "safe at third") Then
+                Death(BaseRunner(2)) = -4
+                OutCounts += 1
                 Death(BaseRunner(1)) = -4
                 BaseRunner(2) = BaseRunner(1)
                 BaseRunner(1) = 999
@@ -520,13 +523,13 @@ ErrAction:
         lnx = BaseSearch(ln1)
 
         If lnx = 999 Then
-            If BaseRunner(0) > 0 Then
+            If BaseRunner(0) < 200 Then
                 BaseRunner(0) = rLnID(Ln)
             Else
-                If BaseRunner(1) > 0 Then
+                If BaseRunner(1) < 200 Then
                     BaseRunner(1) = rLnID(Ln)
                 Else
-                    If BaseRunner(2) > 0 Then
+                    If BaseRunner(2) < 200 Then
                         BaseRunner(2) = rLnID(Ln)
                     End If
                 End If
