@@ -34,7 +34,7 @@ Partial Public Class AutoCollection
         End If
         spW = i
         i = InStr(i + 1, rTest(Ln), ",")
-        ii = InStr(i + 1, rTest(Ln), ".")
+        ii = InStr(spW + 1, rTest(Ln), ".")
         If i = 0 And ii = 0 Then
             i = LenRec
         End If
@@ -93,7 +93,7 @@ Partial Public Class AutoCollection
                             Death(BaseRunner(i)) = -1 : BaseRunner(i) = 999 : PN += 1
                         End If
                     ElseIf InStr(ppW, " to ") Then
-                        ii = InStr(ppW, "to")
+                        ii = InStr(ppW, " to ")
                         dbW = Trim(Mid(ppW, 1, ii - 1))
                         i = BaseSearch(IdSearch(dbW, Ln))
                         Dim j As Integer
@@ -192,7 +192,8 @@ reError:
         If spW = 0 Then spW = LenRec
         If spW < LenRec Then
             sp2 = InStr(spW + 1, rTest(Ln), ",")
-            If sp2 = 0 Then sp2 = InStr(spW + 1, rTest(Ln), ".")
+            i = InStr(spW + 1, rTest(Ln), ".")
+            If sp2 = 0 Or (i > 0 And i < sp2) Then sp2 = i
             If sp2 = 0 Then sp2 = LenRec
         End If
         GoTo SkipD00
@@ -217,6 +218,7 @@ Do01:
             i = InStr(ii + 1, pWord, ",")
             If i = 0 Then
                 i = InStr(ii + 1, pWord, " ")
+                If i = 0 Then i = Len(pWord) + 1
             End If
             p2 = Trim(Mid(pWord, 1, i - 1))
             If Mid(p2, Len(p2), 1) = "," Then p2 = Mid(p2, 1, Len(p2) - 1)
@@ -431,7 +433,7 @@ Do01:
         spW = sp2
         sp2 = InStr(spW + 1, rTest(Ln), ",")
         i = InStr(spW + 1, rTest(Ln), ".")
-        If sp2 = 0 And i > 0 Then sp2 = i
+        If i > 0 And (sp2 = 0 Or i < sp2) Then sp2 = i
         If sp2 = 0 Then sp2 = LenRec
 SkipD00:
         ' A sentence whose first separator is its last character never enters the clause loop.
