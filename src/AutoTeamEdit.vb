@@ -213,14 +213,15 @@ Public Class AutoTeamEdit
         '
         '　データグリッドに表示する
         '
+        DataGridView1.Rows.Clear()
         For cnt = 0 To syukei
             ' Display stops at the first entry with an empty name.
             If rName(cnt) = "" Then
                 Exit Sub
             End If
             DataGridView1.Rows.Add()
-            ' Cells are addressed by cnt, so rows line up only when the grid held no data rows
-            ' before this click.
+            ' Cells are addressed by cnt; the grid is cleared before this loop, so rows line
+            ' up.
             DataGridView1.Item(0, cnt).Value = rNo(cnt)
             DataGridView1.Item(1, cnt).Value = rName(cnt)
             DataGridView1.Item(2, cnt).Value = EJhenkan(rPosi(cnt))
@@ -288,7 +289,7 @@ Public Class AutoTeamEdit
             End If
             ' This is a case-insensitive substring match of TeamName within the page title, and
             ' the first team in reader order wins.
-            If InStr(Title.ToUpper, mstnm(flacnt).ToUpper) <> 0 Then
+            If InStr((Title & "").ToUpper, mstnm(flacnt).ToUpper) <> 0 Then
                 MasterDB = lineupnm(flacnt)
                 LineupDB = masfla(flacnt)
                 Exit For
@@ -309,12 +310,16 @@ Public Class AutoTeamEdit
             If MsgBox("既にファイルは存在します。書き換えますか？", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 CmsCreat.ExecuteNonQuery()  'DELETE文を発行
             Else
+                ConCreat.Close()
                 Exit Sub
             End If
             CmsCreat.ExecuteNonQuery()  'DELETE文を発行
         Else
             ' Creates both the player table and the lineup table, using the names found above.
-            Call CreatMasterTable()
+            If CreatMasterTable() = False Then
+                ConCreat.Close()
+                Exit Sub
+            End If
         End If
         '
         'マスター選手表にデータを書き込む
@@ -443,7 +448,12 @@ Public Class AutoTeamEdit
             cmsL.ExecuteNonQuery()
 
         Catch ex As Exception
+            MsgBox(ex.Message)
             CreatMasterTable = False
+        Finally
+            If Con IsNot Nothing Then
+                Con.Close()
+            End If
         End Try
     End Function
 End Class

@@ -70,6 +70,7 @@ Public Class TeamRosterTests
                         a.Close()
                         a = OpenRoster(t)
                         Gui.Click(a, "Button1_Click")
+                        Gui.Click(a, "Button1_Click")                 'read twice: listed once
                         Assert.Equal(8, a.DataGridView1.Rows.Count)
                         Assert.Equal({"33", "Sam Stone", "先発", "右打ち", "右投げ"}, Enumerable.Range(0, 5).Select(Function(c) CStr(a.DataGridView1(c, 0).Value)))
                         Assert.Equal({"30", "Ike Irons", "右翼手", "両打ち", "右投げ"}, Enumerable.Range(0, 5).Select(Function(c) CStr(a.DataGridView1(c, 6).Value)))
