@@ -78,12 +78,18 @@ Public Class DaisouSet
                 ' list.
                 For colnum = 0 To LineIndex(i)
                     If DataGridView1(1, rownum).Value = PlayLine(i, colnum) Then
-                        ' Hiding the row that holds the current cell throws; that row then stays
-                        ' visible.
+                        ' Hiding the row that holds the current cell throws; the current cell then
+                        ' moves to another visible row before the row is hidden.
                         Try
                             DataGridView1.Rows(rownum).Visible = False
                         Catch
-                            '　何もしない
+                            For Each rw As DataGridViewRow In DataGridView1.Rows
+                                If rw.Visible AndAlso Not rw.IsNewRow AndAlso rw.Index <> rownum Then
+                                    DataGridView1.CurrentCell = rw.Cells(1)
+                                    DataGridView1.Rows(rownum).Visible = False
+                                    Exit For
+                                End If
+                            Next
                         End Try
                         ' This leaves only the column loop; the remaining lineup rows are still
                         ' checked.
@@ -151,6 +157,7 @@ Public Class DaisouSet
         Dim r As Integer
         ' The name is read from column 1 and the position from column 2 of the selected row; the
         ' current cell ends on column 2.
+        If Me.DataGridView1.CurrentCell Is Nothing Then Exit Sub
         r = Me.DataGridView1.CurrentCell.RowIndex
         Me.DataGridView1.CurrentCell = Me.DataGridView1(1, r)
         Me.FirstBox.Text = CStr(Me.DataGridView1.CurrentCell.Value)
@@ -160,6 +167,7 @@ Public Class DaisouSet
 
     Private Sub SecondButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondButton.Click
         Dim r As Integer
+        If Me.DataGridView1.CurrentCell Is Nothing Then Exit Sub
         r = Me.DataGridView1.CurrentCell.RowIndex
         Me.DataGridView1.CurrentCell = Me.DataGridView1(1, r)
         Me.SecondBox.Text = CStr(Me.DataGridView1.CurrentCell.Value)
@@ -169,6 +177,7 @@ Public Class DaisouSet
 
     Private Sub ThirdButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdButton.Click
         Dim r As Integer
+        If Me.DataGridView1.CurrentCell Is Nothing Then Exit Sub
         r = Me.DataGridView1.CurrentCell.RowIndex
         Me.DataGridView1.CurrentCell = Me.DataGridView1(1, r)
         Me.ThirdBox.Text = CStr(Me.DataGridView1.CurrentCell.Value)
