@@ -106,7 +106,7 @@ Partial Class DefensChange
         'FirstCombo
         '
         Me.FirstCombo.FormattingEnabled = True
-        Me.FirstCombo.Items.AddRange(New Object() {"１塁", "２塁", "３塁", "遊撃", "左翼", "右翼", "中堅", "捕手", "指名", "投手"})
+        Me.FirstCombo.Items.AddRange(New Object() {"１塁", "２塁", "３塁", "遊撃", "左翼", "右翼", "中堅", "捕手", "指名", "救援", "先発"})
         Me.FirstCombo.Location = New System.Drawing.Point(164, 21)
         Me.FirstCombo.Name = "FirstCombo"
         Me.FirstCombo.Size = New System.Drawing.Size(62, 20)
