@@ -165,19 +165,24 @@ Public Class DefensChange
         serchB = New String() {FirstMan.Text, SecondMan.Text, ThirdMan.Text, ShortMan.Text, LeftMan.Text, CenterMan.Text, RightMan.Text, CatcherMan.Text, DHMan.Text, PitcherMan.Text}
         ' Indexes 8 and 9 here come from TextBox9 and TextBox10, while serchA and serchB hold DH
         ' at 8 and pitcher at 9. A blank slot gets 99 or 98, which differ from each other and from
-        ' 0 to 8, so a blank never counts as a duplicate. Slot text must be numeric or the
-        ' conversion throws.
-        serchC = New Integer() {TextBox1.Text - 1, TextBox2.Text - 1, TextBox3.Text - 1, TextBox4.Text - 1, TextBox5.Text - 1, TextBox6.Text - 1, TextBox7.Text - 1, TextBox8.Text - 1, 99, 98}
+        ' 0 to 8, so a blank never counts as a duplicate. Slot text that is not a number from 1
+        ' to 9 fails the check.
+        serchC = New Integer() {SlotIndex(TextBox1.Text), SlotIndex(TextBox2.Text), SlotIndex(TextBox3.Text), SlotIndex(TextBox4.Text), SlotIndex(TextBox5.Text), SlotIndex(TextBox6.Text), SlotIndex(TextBox7.Text), SlotIndex(TextBox8.Text), 99, 98}
         If TextBox9.Text = "" Then
             serchC(8) = 99
         Else
-            serchC(8) = TextBox9.Text - 1
+            serchC(8) = SlotIndex(TextBox9.Text)
         End If
         If TextBox10.Text = "" Then
             serchC(9) = 98
         Else
-            serchC(9) = TextBox10.Text - 1
+            serchC(9) = SlotIndex(TextBox10.Text)
         End If
+        For cnt1 = 0 To 9
+            If serchC(cnt1) < 0 Then
+                ret = False
+            End If
+        Next
 
         For cnt1 = 0 To 8
             For cnt2 = cnt1 + 1 To 9
@@ -196,6 +201,14 @@ Public Class DefensChange
             Next
         Next
         CheckInput = ret
+    End Function
+
+    Private Function SlotIndex(ByVal txt As String) As Integer
+        Dim v As Integer
+        If Integer.TryParse(txt, v) AndAlso v >= 1 AndAlso v <= 9 Then
+            Return v - 1
+        End If
+        Return -1
     End Function
 
     Private Sub FirstMan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstMan.Click

@@ -210,11 +210,20 @@ Public Class GameEntryTests
                                                                                   Gui.Click(s, "Button1_Click")
                                                                               End Sub)
                                                      d.BeginInvoke(Sub()                     'the nested dialog needs the next tick
-                                                                       Gui.Click(d, "FirstMan_Click")
-                                                                       Gui.Click(d, "Button2_Click")
+                                                                       Try
+                                                                           Gui.Click(d, "FirstMan_Click")
+                                                                           Dim slot = d.TextBox1.Text
+                                                                           d.TextBox1.Text = "x"           'refused, the dialog stays
+                                                                           Gui.Click(d, "Button2_Click")
+                                                                           d.TextBox1.Text = slot
+                                                                           Gui.Click(d, "Button2_Click")
+                                                                       Finally
+                                                                           If d.Visible Then d.Close()
+                                                                       End Try
                                                                    End Sub)
                                                  End Sub)
                     Gui.Click(f, "SakiShubiHen_Click")
+                    Assert.Equal("選手・守備に重複があります。", Gui.Messages.Last())
                     Assert.Equal("(代)RedUT", f.SakiLine_cmb.Items(1))
                 End Sub)
     End Sub
