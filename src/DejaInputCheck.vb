@@ -167,7 +167,7 @@ Public Class DejaInputCheck
 
         strSQL = strSQL & " WHERE 日付 >= @SearchDate"
 
-        If Team_cmb.Text <> "" Then
+        If Trim(Team_cmb.Text) <> "" Then
             strSQL = strSQL & " AND (先攻Team = @TeamName"
             strSQL = strSQL & " OR 後攻Team = @TeamName)"
         End If
@@ -179,24 +179,28 @@ Public Class DejaInputCheck
         Dim objConnection As New SqlConnection(strConnection)
         Dim objCommand As New SqlCommand(strSQL, objConnection)
         objCommand.Parameters.AddWithValue("@SearchDate", SearchDate)
-        If Team_cmb.Text <> "" Then
+        If Trim(Team_cmb.Text) <> "" Then
             ' The combo holds team IDs, but the query compares team names, so the ID is converted
             ' first. An ID not found in the arrays becomes "".
             objCommand.Parameters.AddWithValue("@TeamName", FullName(myTeamName))
         End If
         objConnection.Open()
-        Dim objDataReader As SqlDataReader
+        Dim objDataReader As SqlDataReader = Nothing
+        Try
 
         objDataReader = objCommand.ExecuteReader()
 
         r = 0
-        ' These three arrays hold indexes 0 to 2500, so at most 2501 games can be read. More raise
-        ' IndexOutOfRangeException.
+        ' These three arrays start with indexes 0 to 2500. All arrays are enlarged in the read loop
+        ' when more games are read.
         ReDim pGameID(2500)
         ReDim pNitID(2500)
         ReDim pNitteiID(2500)
 
         Do While objDataReader.Read()
+            If r > UBound(pGameID) Then
+                ReDim Preserve pHIZUKE(r * 2), pCHm(r * 2), pCid(r * 2), pSENten(r * 2), pBANten(r * 2), pGameID(r * 2), pNitID(r * 2), pKaiID(r * 2), pShuID(r * 2), pNitteiID(r * 2)
+            End If
             ' Reads are by ordinal and follow the SELECT column order. A NULL in any column fails
             ' the assignment.
             pHIZUKE(r) = objDataReader(0)
@@ -237,7 +241,10 @@ Public Class DejaInputCheck
         Next
 
 
-        objConnection.Close()
+        Finally
+            If objDataReader IsNot Nothing Then objDataReader.Close()
+            objConnection.Close()
+        End Try
 
         strHIZUKE = Nothing
         strBAN = Nothing
@@ -318,6 +325,7 @@ Public Class DejaInputCheck
         Dim objCommand As New SqlCommand(sqlSelect, objConnection)
         objConnection.Open()
 
+        Try
         objDataReader = objCommand.ExecuteReader()
         TeamNo = 0
         PlNo = 0
@@ -340,7 +348,10 @@ Public Class DejaInputCheck
             ToTeamNo = ToTeamNo + 1 'チーム数
 
         Loop
-        objConnection.Close()
+        Finally
+            If objDataReader IsNot Nothing Then objDataReader.Close()
+            objConnection.Close()
+        End Try
         Exit Sub
 
     End Sub
@@ -387,14 +398,14 @@ Public Class DejaInputCheck
 
 
         'チーム名をIDから見つける
-        For i = 0 To 15
+        For i = 0 To 16
             If tID = alTeamID(i) Then
                 FullName = alTeam(i)
                 Exit Function
             End If
         Next
 
-        For i = 0 To 15
+        For i = 0 To 16
 
             If tID = nlTeamID(i) Then
                 FullName = nlTeam(i)
