@@ -144,21 +144,23 @@ Public Class DispGraph
         Next
         ' iPointX2 now holds the y of the final cumulative point; above 100 means below .300, so
         ' the legend goes top right, otherwise bottom right, clear of the line's end.
+        Dim legendFont As New Font("MS UI Gothic", 8)
         If iPointX2 > 100 Then
             ' Drawn while the pen is still yellow; the pen turns white only for the second sample,
             ' matching the cumulative and per-period lines.
             e.Graphics.DrawLine(glafPen, 400, 20, 420, 20)
             glafPen.Color = Color.White
             e.Graphics.DrawLine(glafPen, 400, 10, 420, 10)
-            e.Graphics.DrawString("10日間毎の成績", New Font("MS UI Gothic", 8), Brushes.White, CSng(425), 2, Drawstyle.GenericDefault)
-            e.Graphics.DrawString("通算成績", New Font("MS UI Gothic", 8), Brushes.White, CSng(425), CSng(15), Drawstyle.GenericDefault)
+            e.Graphics.DrawString("10日間毎の成績", legendFont, Brushes.White, CSng(425), 2, Drawstyle.GenericDefault)
+            e.Graphics.DrawString("通算成績", legendFont, Brushes.White, CSng(425), CSng(15), Drawstyle.GenericDefault)
         Else
             e.Graphics.DrawLine(glafPen, 400, 290, 420, 290)
             glafPen.Color = Color.White
             e.Graphics.DrawLine(glafPen, 400, 280, 420, 280)
-            e.Graphics.DrawString("10日間毎の成績", New Font("MS UI Gothic", 8), Brushes.White, CSng(425), CSng(272), Drawstyle.GenericDefault)
-            e.Graphics.DrawString("通算成績", New Font("MS UI Gothic", 8), Brushes.White, CSng(425), CSng(285), Drawstyle.GenericDefault)
+            e.Graphics.DrawString("10日間毎の成績", legendFont, Brushes.White, CSng(425), CSng(272), Drawstyle.GenericDefault)
+            e.Graphics.DrawString("通算成績", legendFont, Brushes.White, CSng(425), CSng(285), Drawstyle.GenericDefault)
         End If
+        legendFont.Dispose()
         glafPen.Dispose()
     End Sub
 
