@@ -106,9 +106,11 @@ Public Class ExDataGridView
         Next
         '汚名復活　dgv.ドッキングセル　は　List(Of Integer)型だったのです。
         '2011/02/02
-        For Each Dia In Me.ドッキングセル
+        For Dia As Integer = 0 To Me.ドッキングセル.Count - 1
             For i As Integer = Dia To Dia + Me.ドッキングセル(Dia) - 1
-                rtnAL(Dia) = Me.FullHedTxt(Dia)
+                If Me.FullHedTxt IsNot Nothing AndAlso Dia < Me.FullHedTxt.Length Then
+                    rtnAL(i) = Me.FullHedTxt(Dia)
+                End If
             Next
         Next
         Return rtnAL
@@ -121,11 +123,13 @@ Public Class ExDataGridView
         Dim flg As Integer = 0
         ' Only a value above 1 counts as a join; a value of 1 paints the same as an unjoined
         ' column.
-        For Each Dia In Me.ドッキングセル
-            If Dia > 1 Then
-                flg = 1
-            End If
-        Next
+        If Me.ドッキングセル IsNot Nothing Then
+            For Each Dia In Me.ドッキングセル
+                If Dia > 1 Then
+                    flg = 1
+                End If
+            Next
+        End If
         If flg = 1 Then
             ' Stacked rows need a fixed height: 36 gives each row 18, the single-row height used
             ' otherwise. Turning off resizing keeps the user from squeezing the rows together.
@@ -362,6 +366,7 @@ Public Class ExDataGridView
                 pen2.Dispose()
                 LineCr.Dispose()
                 brush.Dispose()
+                FontSample.Dispose()
             End Try
         End If
     End Sub
