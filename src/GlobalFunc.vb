@@ -464,7 +464,7 @@ Module GlobalFunc
             wOffset = i + wLT
             i = InStr(wOffset, wVal, wTarget)
         End If
-        Do While wOffset < wLV And i > 0
+        Do While wOffset <= wLV And i > 0
             '境界文字チェック
             wValue = Mid(wVal, i - 1, 1)
             If wValue = " " Or wValue = "." Or _
@@ -622,8 +622,7 @@ gInstr_OUT:
             If i = 0 Then
                 Exit While
             End If
-            i = i + 1
-            wOffset = i
+            wOffset = i + 1
             wCount = wCount + 1
         End While
 
