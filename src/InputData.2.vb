@@ -237,6 +237,7 @@ Partial Public Class InputData
         frm.Dispose()
         ' Team data is reloaded after the modal dialog closes so edits made there show in the
         ' current batter and fielder.
+        WORK = "SAKI"
         Call TeamDataGet()
         If OmoteUra = "表" Then
             AtackNm.Text = SakiBat_cmb.Text
@@ -259,6 +260,7 @@ Partial Public Class InputData
 
         'デモ終了時にフォームを破棄
         frm.Dispose()
+        WORK = "ATO"
         Call TeamDataGet()
         If OmoteUra = "裏" Then
             AtackNm.Text = AtoBat_cmb.Text
@@ -287,6 +289,7 @@ Partial Public Class InputData
         Next
         'デモ終了時にフォームを破棄
         frm.Dispose()
+        WORK = "SAKI"
         Call TeamDataGet()
         If OmoteUra = "表" Then
             AtackNm.Text = SakiBat_cmb.Text

@@ -24,6 +24,7 @@ Partial Public Class InputData
             atoDefs(i, 0) = frm.atoDefs(i)
         Next i
         frm.Dispose()
+        WORK = "ATO"
         TeamDataGet()      '球団データを取得する
         If OmoteUra = "裏" Then
             AtackNm.Text = AtoBat_cmb.Text
@@ -195,7 +196,7 @@ Partial Public Class InputData
         ' With no matching team, MDF and LDF keep their previous values. With several rows, the
         ' last one wins.
         Do While dr.Read()
-            If WORK = "SAKI" Then
+            If WORK <> "ATO" Then
                 MDF = dr(0)
                 LDF = dr(1)
             Else
@@ -205,7 +206,7 @@ Partial Public Class InputData
         Loop
         cn.Close()
         '
-        If WORK = "SAKI" Then
+        If WORK <> "ATO" Then
             TableName = MDF
         Else
             TableName = MDF2
@@ -220,7 +221,7 @@ Partial Public Class InputData
         ReDim throwColumn(50)
 
         'マスターレコード取得(投手)
-        If WORK = "SAKI" Then
+        If WORK <> "ATO" Then
             TableName = MDF
         Else
             TableName = MDF2
@@ -242,7 +243,7 @@ Partial Public Class InputData
                 i = i + 1
             End While
             If i = 0 Then
-                If WORK = "SAKI" Then
+                If WORK <> "ATO" Then
                     TableName = MDF
                 Else
                     TableName = MDF2
@@ -262,7 +263,7 @@ Partial Public Class InputData
             End If
         Catch
             cn.Close()
-            If WORK = "SAKI" Then
+            If WORK <> "ATO" Then
                 TableName = MDF
             Else
                 TableName = MDF2
@@ -297,7 +298,7 @@ Partial Public Class InputData
         Next idx
 
         'ラインアップレコード取得
-        If WORK = "SAKI" Then
+        If WORK <> "ATO" Then
             TableName = LDF
         Else
             TableName = LDF2
@@ -334,7 +335,7 @@ Partial Public Class InputData
                     Exit Function
                 End If
                 frm = New LineupSet
-                If WORK = "SAKI" Then
+                If WORK <> "ATO" Then
                     TableName = LDF
                     NTableName = MDF
                 Else
@@ -357,7 +358,7 @@ Partial Public Class InputData
             End If
         Catch
             cn.Close()
-            If WORK = "SAKI" Then
+            If WORK <> "ATO" Then
                 TableName = MDF
             Else
                 TableName = MDF2
@@ -372,7 +373,7 @@ Partial Public Class InputData
                     TeamMasterEdit.Show()
                 End If
             End If
-            If WORK = "SAKI" Then
+            If WORK <> "ATO" Then
                 TableName = LDF
             Else
                 TableName = LDF2
@@ -383,7 +384,7 @@ Partial Public Class InputData
         End Try
         cn.Close()
 
-        If i >= 8 Then
+        If i >= 9 Then
             'ラインアップコンボ再設定
             If WORK = "ATO" Then
                 i = 0
@@ -405,7 +406,7 @@ Partial Public Class InputData
         End If
 
         'メモリへ展開
-        If WORK = "SAKI" Then
+        If WORK <> "ATO" Then
             For i = 0 To 8
                 sakiLine(i, 0) = lineup(i, 0)
                 sakiDefs(i, 0) = lineDef(i, 0)
@@ -436,7 +437,7 @@ Partial Public Class InputData
         Try
             ConnectionString = gConnection
             Connect = New SqlConnection(ConnectionString)
-            If WORK = "SAKI" Then
+            If WORK <> "ATO" Then
                 TableName = MDF
                 NTableName = LDF
             Else
@@ -469,6 +470,7 @@ Partial Public Class InputData
             Scommand.ExecuteNonQuery()
             Connect.Close()
         Catch ex As Exception
+            If Connect IsNot Nothing Then Connect.Close()
             Ret = False
         End Try
         Return (Ret)
