@@ -350,6 +350,9 @@ Partial Public Class InputData
         i = 0
 
         Select Case Hit
+            Case "振逃げ"
+                SisikyuShori(Hit)
+                Exit Sub
             Case "安打", "敵失出", "出塁", "野選", "敬遠" '敬遠は出塁して正味安打数に加えない
                 Batt = Batting.Text
                 If Batt = "四球" Or Batt = "死球" Or Batt = "振逃げ" Or Batt = "打撃妨害" Or Batt = "敬遠" Then

@@ -351,6 +351,17 @@ Public Class GameEntryTests
     End Sub
 
     <Fact>
+    Public Sub DroppedThirdStrike_BatterReachesFirstAndForcesTheRunner()
+        Gui.Run(Sub()
+                    Dim f = NewGame()
+                    Play(f, "空振り", "振逃げ", "")                   'Red1 to first
+                    Assert.Equal({"Red1", "", ""}, {f.Firstman_l.Text, f.Secondman_l.Text, f.Thirdman_l.Text})
+                    Play(f, "空振り", "振逃げ", "")                   'Red2 to first, Red1 forced to second
+                    Assert.Equal({"Red2", "Red1", ""}, {f.Firstman_l.Text, f.Secondman_l.Text, f.Thirdman_l.Text})
+                End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PinchRunner_RowHasOutsNoLobAndItsOwnId()
         Gui.Run(Sub()
                     Dim f = NewGame()
