@@ -9,7 +9,8 @@ Partial Public Class InputData
         ' Each runner moves up only as far as the chain of occupied bases forces him. With all
         ' three occupied, the runner on third is scored.
         If val = "振逃げ" Then
-            If SecondMan = "" Then
+            If FirstMan = "" Then
+            ElseIf SecondMan = "" Then
                 SecondMan = FirstMan
                 FirstMan = BatMan
                 RadioButton2.Checked = True
@@ -29,7 +30,8 @@ Partial Public Class InputData
 
         ' With the bases loaded, the runner on third is forced home and the others move up one
         ' base. Only a 四球 credits the batter with an RBI.
-        If RadioButton1.Checked And RadioButton2.Checked And RadioButton3.Checked Then
+        If val = "振逃げ" Then
+        ElseIf RadioButton1.Checked And RadioButton2.Checked And RadioButton3.Checked Then
             If val = "四球" Then EarnPoint += 1
             TokutenRegist(ThirdMan)
 
@@ -292,14 +294,16 @@ OKData:
             Case "１塁"
                 runnerAdvance = BasemanSearch(ThirdMan)
                 runnerAdvance = BasemanSearch(FirstMan)
-                DataGridView1.Item(9, runnerAdvance).Value = -1
+                If FirstMan = "" Then Return
+                If runnerAdvance > -1 Then DataGridView1.Item(9, runnerAdvance).Value = -1
                 FirstMan = ""
                 RadioButton1.Checked = False
 
             Case "２塁"
                 runnerAdvance = BasemanSearch(ThirdMan)
                 runnerAdvance = BasemanSearch(SecondMan)
-                DataGridView1.Item(9, runnerAdvance).Value = -1
+                If SecondMan = "" Then Return
+                If runnerAdvance > -1 Then DataGridView1.Item(9, runnerAdvance).Value = -1
                 SecondMan = ""
                 RadioButton2.Checked = False
 
