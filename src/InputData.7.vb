@@ -462,6 +462,7 @@ Partial Public Class InputData
         DateTimePicker1.CustomFormat = "yyyy/MM/dd"
 
         Myconnection.Open()
+        Try
 
         Dim IdNo As Integer
 
@@ -558,7 +559,9 @@ Partial Public Class InputData
         cmd1.Parameters.AddWithValue("@StartID", Gid + 1)
         cmd1.Parameters.AddWithValue("@EndID", Gid + MaxGameID + 1)
         cmd1.ExecuteNonQuery()
+        Finally
         Myconnection.Close()
+        End Try
 
         MyBase.Close()
 
