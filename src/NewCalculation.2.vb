@@ -506,6 +506,7 @@ Partial Public Class NewCalculation
         SQL = "SELECT * FROM 成績集計マスタ"
         MySQLConcection = gConnection
         MyConnection = New SqlClient.SqlConnection(MySQLConcection)
+        Try
         sqlCmd = New SqlClient.SqlCommand(SQL, MyConnection)
         MyConnection.Open()
         MyReader1 = sqlCmd.ExecuteReader()
@@ -591,6 +592,9 @@ Partial Public Class NewCalculation
         GameCountSum(Km, Km2, tenNum)
         Erase Km
         Erase Km2
+        Finally
+            MyConnection.Close()
+        End Try
     End Sub
 
     Private Sub DataClear()
@@ -602,6 +606,7 @@ Partial Public Class NewCalculation
             Gihi(I) = 0
             Tokuten(I) = 0            ' 得点
             RBI(I) = 0                        ' 打点
+            Hits(I) = 0                       ' ヒット
             Niruida(I) = 0                     ' 2塁打
             Sanruida(I) = 0               ' 3塁打
             Honruida(I) = 0                   ' ホームラン
@@ -676,6 +681,8 @@ Partial Public Class NewCalculation
         MyConnection.Close()
         Exit Sub
 ErrorHandler:
+        If MyReader IsNot Nothing Then MyReader.Close()
+        If MyConnection IsNot Nothing Then MyConnection.Close()
         MsgBox(Err.Description)
 
     End Sub
@@ -716,6 +723,7 @@ ErrorHandler:
         End While
 
         MyReader.Close()
+        MyConnection.Close()
     End Sub
 
     Private Function FullToShort(ByVal val As String) As String
