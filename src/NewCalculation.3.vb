@@ -27,6 +27,7 @@ Partial Public Class NewCalculation
         ItemAa = ItemA_a.Text
         ItemAs = ItemA_s.Text
         ReDim Calc(2000)
+        ReDim CalcA(2000)
         ' If both fields of the first term are empty, no result is written and the grid is left
         ' newly created but empty.
         If (Len(ItemAa) = 0 And Len(ItemAs) = 0) Then
@@ -63,6 +64,7 @@ Partial Public Class NewCalculation
         ItemBa = ItemB_a.Text
         ItemBs = ItemB_s.Text
         ReDim Calc(2000)
+        ReDim CalcB(2000)
         If Len(ItemBa) > 0 Then
             iBa = Split(ItemBa, ",")
             maxBa = UBound(iBa)
@@ -94,6 +96,7 @@ Partial Public Class NewCalculation
         ItemCa = ItemC_a.Text
         ItemCs = ItemC_s.Text
         ReDim Calc(2000)
+        ReDim CalcC(2000)
         If Len(ItemCa) > 0 Then
             iCa = Split(ItemCa, ",")
             maxCa = UBound(iCa)
@@ -136,6 +139,7 @@ Partial Public Class NewCalculation
         ItemDa = ItemD_a.Text
         ItemDs = ItemD_s.Text
         ReDim Calc(2000)
+        ReDim CalcD(2000)
         If Len(ItemDa) > 0 Then
             iDa = Split(ItemDa, ",")
             maxDa = UBound(iDa)
