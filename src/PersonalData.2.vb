@@ -33,7 +33,7 @@ Partial Public Class PersonalData
         ' Plate appearances = AB + BB + SH + SF (BB holds the hit-by-pitches). Example: 400 + 43 + 5 + 4 = 452.
         Total = lAB + Val(bb_t.Text) + Val(sg_t.Text) + Val(sf_t.Text)
         ac_t.Text = Total
-        ba_t.Text = Format(CDbl(h_t.Text) / CDbl(ab_t.Text), "0.000")
+        If lAB > 0 Then ba_t.Text = Format(CDbl(h_t.Text) / CDbl(ab_t.Text), "0.000")
 
         ' OBP = (H + BB) / (AB + BB + SF). Example: 160 / 444 = 0.360.
         XD = lAB + Val(bb_t.Text) + Val(sf_t.Text)
@@ -66,7 +66,7 @@ Partial Public Class PersonalData
         sf_t.Text = DataSum(Gihi)
         go_t.Text = DataSum(Grounded)
         fl_t.Text = DataSum(Flied)
-        gf_t.Text = Format(Val(go_t.Text) / Val(fl_t.Text), "0.000")
+        If Val(fl_t.Text) > 0 Then gf_t.Text = Format(Val(go_t.Text) / Val(fl_t.Text), "0.000")
 
         XD = Val(h_t.Text) + Val(bb_t.Text)
         XH2 = lAB + Val(bb_t.Text) + Val(sf_t.Text)
@@ -179,8 +179,8 @@ Partial Public Class PersonalData
         hlc_t.Text = LCHit
         hle_t.Text = LHit
         ' VB's / gives a Double, so integer counts are not cut short. Example: 30 / 100 = 0.300.
-        rpa_t.Text = Format(RPBA / R_AB, "0.000")
-        lpa_t.Text = Format(LPBA / L_AB, "0.000")
+        If R_AB > 0 Then rpa_t.Text = Format(RPBA / R_AB, "0.000")
+        If L_AB > 0 Then lpa_t.Text = Format(LPBA / L_AB, "0.000")
 
         Team_t.Text = Team(0)
         Defens_t.Text = GlobalFunc.EJhenkan(Defense)

@@ -255,7 +255,9 @@ Partial Public Class PersonalData
 
 
         ' / gives a Double, so 3 hits in 10 at-bats shows "0.300".
-        DataGridView1(0, 1).Value = Format((Hits / BatSut), "0.000")   '打率の計算
+        If BatSut > 0 Then
+            DataGridView1(0, 1).Value = Format((Hits / BatSut), "0.000")   '打率の計算
+        End If
         DataGridView1(1, 1).Value = BatSut
         DataGridView1(2, 1).Value = Hits
         DataGridView1(3, 1).Value = LongHit

@@ -242,12 +242,12 @@ Public Class StatsTests
                     ' S's one plate appearance is a sacrifice: no period rows are saved for him, his sheet opens
                     Dim sac As String() = Nothing, log As List(Of String) = Nothing
                     Gui.OnShown(Of PersonalData)(Sub(d)
-                                                     sac = (From b In {d.ac_t, d.ab_t, d.rc_t, d.ob_t, d.gkt_t} Select b.Text).ToArray()
+                                                     sac = (From b In {d.ac_t, d.ab_t, d.rc_t, d.ob_t, d.gkt_t, d.ba_t, d.rpa_t} Select b.Text).ToArray()
                                                      log = Lines(d.DataGridView2)
                                                      d.Close()
                                                  End Sub)
                     Gui.Click(f, "DataGridView1_CellContentClick", New DataGridViewCellEventArgs(1, Lines(f.DataGridView1).FindIndex(Function(l) l.Contains("S Sac")))) 'saves the totals
-                    Assert.Equal({"0", "0", "", "", "0"}, sac)
+                    Assert.Equal({"0", "0", "", "", "0", "", ""}, sac)
                     Assert.StartsWith("|合計||1|0|", log.Last())
                     Dim p As New PersonalData
                     p.PersonalPlayerName = "W Walker"
