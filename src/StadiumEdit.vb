@@ -96,6 +96,7 @@ Public Class StadiumEdit
             idx += 1
         End While
         dr.Close()
+        cn.Close()
         ' For example, 30 rows read gives idx 30 and MaxRow 29.
         MaxRow = idx - 1
 
@@ -138,6 +139,7 @@ Public Class StadiumEdit
             If Me.DataGridView1(6, i).Value = 2 Then
                 str = "INSERT INTO 球場"
                 str += " (Stadium,Team,City,Surface,Roof) "
+                str += " OUTPUT INSERTED.ID "
                 str += "VALUES("
                 str += " @Stadium"
                 str += " ,@Team"
@@ -150,7 +152,8 @@ Public Class StadiumEdit
                 cmd.Parameters.AddWithValue("@City", Convert.ToString(Me.DataGridView1(3, i).Value))
                 cmd.Parameters.AddWithValue("@Surface", Convert.ToString(Me.DataGridView1(4, i).Value))
                 cmd.Parameters.AddWithValue("@Roof", Convert.ToString(Me.DataGridView1(5, i).Value))
-                cmd.ExecuteNonQuery()
+                Me.DataGridView1(0, i).Value = cmd.ExecuteScalar()
+                Me.DataGridView1(6, i).Value = 1
             End If
         Next
 
@@ -218,11 +221,13 @@ Public Class StadiumEdit
         End If
 
         idx = e.RowIndex
+        If idx > MaxRow Then MaxRow = idx
         ' Rows already marked for insert or delete keep that mark, so edits never turn them back
-        ' into updates. A loaded row's empty flag counts as none of these values and becomes 1.
+        ' into updates. A loaded row's empty flag counts as none of these values and becomes 1; a
+        ' row typed into the blank bottom row has no ID yet and becomes 2.
         If Me.DataGridView1(6, idx).Value <> 2 And Me.DataGridView1(6, idx).Value <> -1 And Me.DataGridView1(6, idx).Value <> -2 And Me.DataGridView1(6, idx).Value <> 1 Then
 
-            Me.DataGridView1(6, idx).Value = 1
+            Me.DataGridView1(6, idx).Value = If(Me.DataGridView1(0, idx).Value Is Nothing, 2, 1)
         End If
     End Sub
 End Class

@@ -153,8 +153,8 @@ Namespace Global.System.Data.SqlClient
 
         ' The server's part for the T-SQL the program sends: [dbo]. prefixes, CLUSTERED keys,
         ' WITH (...) index options and ON [PRIMARY] in CREATE TABLE, sysobjects/object_id look-ups,
-        ' GETDATE(), numbers written straight before AND/OR, and text columns compared without
-        ' regard to case.
+        ' GETDATE(), OUTPUT INSERTED (SQLite's RETURNING), numbers written straight before AND/OR,
+        ' and text columns compared without regard to case.
         Friend Shared Function Translate(ByVal sql As String) As String
             Dim s As String = Regex.Replace(sql, "\[dbo\]\.", "", RegexOptions.IgnoreCase)
             If Regex.IsMatch(s, "^\s*CREATE\s+TABLE", RegexOptions.IgnoreCase) Then
@@ -167,6 +167,7 @@ Namespace Global.System.Data.SqlClient
             s = Regex.Replace(s, "\bObjectProperty\s*\(\s*ID\s*,\s*'IsUserTable'\s*\)", "1", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\bobject_id\s*\(([^)]*)\)", "(SELECT name FROM sqlite_master WHERE type='table' AND name=$1 COLLATE NOCASE)", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\bGETDATE\s*\(\s*\)", "datetime('now','localtime')", RegexOptions.IgnoreCase)
+            s = Regex.Replace(s, "\bOUTPUT\s+INSERTED\.(\w+)\s+(VALUES\s*\(.*\))\s*$", "$2 RETURNING $1", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             s = Regex.Replace(s, "(?<![\w.])(\d+)(AND|OR)\b", "$1 $2", RegexOptions.IgnoreCase)
             Return s
         End Function

@@ -18,7 +18,8 @@ Public Class DatabaseTests
                         f.DataGridView1.CurrentRow.Cells(4).Value = "Grass"
                     Next
                     Gui.Click(f, "Button2_Click")
-                    Assert.Equal({"保存しました。"}, Gui.Messages)
+                    Gui.Click(f, "Button2_Click")
+                    Assert.Equal({"保存しました。", "保存しました。"}, Gui.Messages)
                     f.Close()
 
                     f = New StadiumEdit
@@ -46,7 +47,9 @@ Public Class DatabaseTests
                     f.Show()
                     Gui.TypeInto(f.DataGridView1, 1, 0, "Fenway Park")
                     Assert.Equal("Fenway Park", f.DataGridView1(1, 0).Value)
-                    Assert.Equal(1, f.DataGridView1(6, 0).Value)
+                    Assert.Equal(2, f.DataGridView1(6, 0).Value)
+                    Gui.Click(f, "Button2_Click")
+                    Assert.Equal("Fenway Park", TestDb.Scalar("SELECT Stadium FROM 球場"))
                 End Sub)
     End Sub
 
