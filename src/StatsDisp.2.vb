@@ -173,6 +173,7 @@ Partial Public Class StatsDisp
         Dim SQL As String = ""
 
         cn = New SqlConnection(GlobalFunc.gConnection)
+        Try
         SQL = "SELECT TeamName,League,TeamID FROM 球団マスタ"
         cmdTeam = New SqlCommand(SQL, cn)
         cn.Open()
@@ -209,8 +210,8 @@ Partial Public Class StatsDisp
         drGame.Close()
 
         SQL = "SELECT ＭａｘＩＤ,ＬａｔｅｓｔＤａｔｅ FROM 成績集計Ｉｎｄｅｘ "
-        SQL &= " GROUP BY ＭａｘＩＤ,ＬａｔｅｓｔＤａｔｅ,記録日"
-        SQL &= " HAVING 記録日 = MAX(記録日)"
+        SQL &= " WHERE 記録日 = (SELECT MAX(記録日) FROM 成績集計Ｉｎｄｅｘ)"
+        SQL &= " GROUP BY ＭａｘＩＤ,ＬａｔｅｓｔＤａｔｅ"
         cmdIndex = New SqlCommand(SQL, cn)
         drIndex = cmdIndex.ExecuteReader()
         ' If the index table has no rows, this date and a SumID of 0 remain, so any schedule row
@@ -223,6 +224,9 @@ Partial Public Class StatsDisp
         End While
         drIndex.Close()
         cn.Close()
+        Finally
+            cn.Close()
+        End Try
 
         ' Ordinal string comparison: it is only correct while both dates use the same zero-padded
         ' form as the default, e.g. "2015/04/06". If neither the ID nor the date is newer, the
