@@ -242,8 +242,10 @@ Partial Public Class StatsDisp
     Private Sub DataGridView1_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles DataGridView1.Scroll
 
         ' MouseDown reads offsetX to turn a click x into a grid content x.
-        offsetX = e.NewValue
-        offsetXold = e.OldValue
+        If e.ScrollOrientation = System.Windows.Forms.ScrollOrientation.HorizontalScroll Then
+            offsetX = e.NewValue
+            offsetXold = e.OldValue
+        End If
         Debug.Print(e.NewValue & "#" & e.ScrollOrientation.ToString)
 
     End Sub
