@@ -193,9 +193,9 @@ Partial Public Class StatsDisp
             cmd7.ExecuteNonQuery()
 
             For k = 0 To MaxID
-                ' Only players with at-bats, strikeouts or walks in this table are written.
+                ' Only players with something recorded in this table are written.
                 ' All-zero rows are dropped and are simply not read back on the next load.
-                If Dasuu(k, t) > 0 Or Sansin(k, t) > 0 Or Sikyuu(k, t) > 0 Then
+                If Dasuu(k, t) > 0 Or Sansin(k, t) > 0 Or Sikyuu(k, t) > 0 Or Gida(k, t) > 0 Or Gihi(k, t) > 0 Or Tokuten(k, t) > 0 Or RBI(k, t) > 0 Or Tourui(k, t) > 0 Or TouruiSi(k, t) > 0 Or HitByP(k, t) > 0 Or Keien(k, t) > 0 Then
                     SQLX = "INSERT INTO 成績集計結果" & th
                     SQLX = SQLX & "(ＩＤ,Dasuu,Gida,Gihi,Tokuten,RBI,Hits,Niruida,Sanruida,Honruida,Sansin,Tourui,TouruiSi,Sikyuu,Grounded,Flied,DoubleP,HitByP,Keien)"
                     SQLX = SQLX & "VALUES ("
@@ -327,6 +327,7 @@ SaveError:
         Label6.Visible = False
         Exit Function
 SaveError:
+        If cnn IsNot Nothing Then cnn.Close()
         Return False
     End Function
     Private Sub Data2Load()
@@ -381,19 +382,25 @@ SaveError:
         ' which blocks CalculatedData2_Save.
         Data3LoadSumi = True
 
-' Reached both after success and after an error, so there is no separate error handling.
+' Reached both after success and after an error; closing again after success is harmless.
 LoadError:
+        If dR IsNot Nothing Then dR.Close()
+        If cnn IsNot Nothing Then cnn.Close()
     End Sub
 
     Private Sub StatsDisp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Both save results are ignored, and the form closes whether or not they failed. Only the
-        ' first save shows the wait cursor.
+        ' If a save fails, the user is told before the form closes. Only the first save shows the
+        ' wait cursor.
+        Dim saveOk As Boolean = True
         If UpdateFlag1 = True Then
             Me.Cursor = Cursors.WaitCursor
-            Call CalculatedData1_Save()
+            If CalculatedData1_Save() = False Then saveOk = False
         End If
-        If UpdateFlag2 = True Then Call CalculatedData2_Save()
+        If UpdateFlag2 = True Then
+            If CalculatedData2_Save() = False Then saveOk = False
+        End If
         Me.Cursor = Cursors.Default
+        If saveOk = False Then MsgBox("集計データの保存に失敗しました。")
     End Sub
     ''' <summary>
     ''' Loads the pitcher list, then decides whether the tendencies need saving again by comparing
@@ -437,7 +444,7 @@ LoadError:
         dR2.Close()
         SQL = "SELECT ＭａｘＩＤ,ＬａｔｅｓｔＤａｔｅ FROM 成績集計Ｉｎｄｅｘ２ "
         SQL = SQL & " GROUP BY ＭａｘＩＤ,ＬａｔｅｓｔＤａｔｅ,記録日"
-        SQL = SQL & " HAVING 記録日 = MAX(記録日)"
+        SQL = SQL & " HAVING 記録日 = (SELECT MAX(記録日) FROM 成績集計Ｉｎｄｅｘ２)"
         cmd3 = New System.Data.SqlClient.SqlCommand(SQL, cnn)
         dR3 = cmd3.ExecuteReader()
         ' Defaults for when no index row exists: i stays 0 and the date is early, so any real

@@ -239,7 +239,7 @@ Public Class StatsTests
                     ' view 2: F's outs are 0, so RC/27 stays blank and the row fills
                     Dim full = Lines(f.DataGridView1).First(Function(l) l.Contains("F Full")).Split("|"c)
                     Assert.Equal({"", "0.700"}, {full(18), full(23)}) 'RC/27, GPA
-                    ' S's one plate appearance is a sacrifice: no period rows are saved for him, his sheet opens
+                    ' S's one plate appearance is a sacrifice: his period row is saved and his sheet opens
                     Dim sac As String() = Nothing, log As List(Of String) = Nothing
                     Gui.OnShown(Of PersonalData)(Sub(d)
                                                      sac = (From b In {d.ac_t, d.ab_t, d.rc_t, d.ob_t, d.gkt_t, d.ba_t, d.rpa_t} Select b.Text).ToArray()
@@ -247,7 +247,7 @@ Public Class StatsTests
                                                      d.Close()
                                                  End Sub)
                     Gui.Click(f, "DataGridView1_CellContentClick", New DataGridViewCellEventArgs(1, Lines(f.DataGridView1).FindIndex(Function(l) l.Contains("S Sac")))) 'saves the totals
-                    Assert.Equal({"0", "0", "", "", "0", "", ""}, sac)
+                    Assert.Equal({"1", "0", "", "", "0", "", ""}, sac)
                     Assert.StartsWith("|合計||1|0|", log.Last())
                     Dim p As New PersonalData
                     p.PersonalPlayerName = "W Walker"
