@@ -192,8 +192,17 @@ Partial Public Class NewCalculation
         Finally
 
             '終了処理 
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objBook)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(objBooks)
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            If objSheet IsNot Nothing Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(objSheet)
+            End If
+            If objBook IsNot Nothing Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(objBook)
+            End If
+            If objBooks IsNot Nothing Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(objBooks)
+            End If
             System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
         End Try
 

@@ -17,6 +17,7 @@ Partial Public Class StatsDisp
         Dim XLApp As New Excel.ApplicationClass
         Dim WBS As Excel.Workbooks = Nothing
         Dim WBK As Excel.Workbook = Nothing
+        Dim Wks As Excel.Worksheet = Nothing
 
         Try
             'Visibleプロパティを設定する（省略可能、初期値：False）
@@ -29,7 +30,7 @@ Partial Public Class StatsDisp
             WBK = WBS.Add()
 
             'アクティブシートを取得する
-            Dim Wks As Excel.Worksheet = _
+            Wks = _
                 DirectCast(XLApp.ActiveSheet, Excel.Worksheet)
 
             '列幅の設定
@@ -200,9 +201,18 @@ Partial Public Class StatsDisp
             End If
 
         Finally
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(WBK)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(WBS)
-            ' The workbook, the collection and the application are released in reverse order of
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            If Wks IsNot Nothing Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(Wks)
+            End If
+            If WBK IsNot Nothing Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(WBK)
+            End If
+            If WBS IsNot Nothing Then
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(WBS)
+            End If
+            ' The sheet, the workbook, the collection and the application are released in reverse order of
             ' creation. Quit is never called, so Excel stays open and visible with the new sheet
             ' for the user.
             System.Runtime.InteropServices.Marshal.ReleaseComObject(XLApp)
