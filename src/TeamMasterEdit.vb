@@ -185,7 +185,7 @@ Public Class TeamMasterEdit
         iColumn2.Items.Add("両打ち")
         DataGridView1.Columns.Insert(DataGridView1.Columns("Batting").Index, iColumn2)
         DataGridView1.Columns.Remove("Batting")
-        iColumn.Name = "Batting"
+        iColumn2.Name = "Batting"
 
         iColumn3 = New DataGridViewComboBoxColumn()
         iColumn3.Items.Add("右投げ")
@@ -193,7 +193,7 @@ Public Class TeamMasterEdit
         iColumn3.Items.Add("両投げ")
         DataGridView1.Columns.Insert(DataGridView1.Columns("Throw").Index, iColumn3)
         DataGridView1.Columns.Remove("Throw")
-        iColumn.Name = "Throw"
+        iColumn3.Name = "Throw"
 
         DataGridView1.Columns(2).HeaderText = "守備"
         DataGridView1.Columns(3).HeaderText = "打撃"
@@ -247,7 +247,12 @@ Public Class TeamMasterEdit
             Return
         End If
 
-        CurX = DataGridView1.CurrentRow.Index
+        ' Hidden columns are only written from code, so they never mark a row as changed.
+        If e.RowIndex < 0 OrElse Not DataGridView1.Columns(e.ColumnIndex).Visible Then
+            Return
+        End If
+
+        CurX = e.RowIndex
 
         ' A row already marked 2 must stay an insert.
         If DataGridView1(6, CurX).Value = 0 Then
@@ -305,6 +310,7 @@ Public Class TeamMasterEdit
         Dim RowSu As Long
         Dim nPoint As Integer
         Dim nLast As Integer
+        Dim tr As SqlTransaction
 
         If Not CheckInput() Then
             Return
@@ -325,6 +331,8 @@ Public Class TeamMasterEdit
             cn.Close()
             Return
         End If
+        tr = cn.BeginTransaction()
+        cm1.Transaction = tr
         cm1.ExecuteNonQuery()
 
         ' Last data-row index: 3 data rows plus the new-entry row gives Count 4 and RowSu 2.
@@ -346,18 +354,18 @@ Public Class TeamMasterEdit
             End If
 
             buf = buf & ")"
-            cm1 = New SqlCommand(buf, cn)
+            cm1 = New SqlCommand(buf, cn, tr)
             cm1.Parameters.AddWithValue("@NAME", CStr(DataGridView1(1, i).Value) & "")
             cm1.Parameters.AddWithValue("@Position", JEhenkan(DataGridView1(2, i).Value) & "")
             cm1.Parameters.AddWithValue("@Batting", JEhenkan2(DataGridView1(3, i).Value) & "")
             cm1.Parameters.AddWithValue("@Throw", JEhenkan3(DataGridView1(4, i).Value) & "")
             cm1.ExecuteNonQuery()
         Next
+        tr.Commit()
         cn.Close()
 
 
-        ' Each array holds indices 0 to 2000; a player master with more rows runs past the end and
-        ' drops into ERRORHENDLING.
+        ' Each array starts with indices 0 to 2000 and grows while the player master is read.
         Dim SQLstr(2000) As String
         Dim SQLstr2(2000) As String
         Dim SQLstr3(2000) As String
@@ -377,6 +385,13 @@ Public Class TeamMasterEdit
 
         i = 0
         While dr2.Read
+            If i > UBound(PNam) Then
+                ReDim Preserve PNam(i * 2)
+                ReDim Preserve SQLstr(i * 2)
+                ReDim Preserve SQLstr2(i * 2)
+                ReDim Preserve SQLstr3(i * 2)
+                ReDim Preserve nTOURAI(i * 2)
+            End If
             PNam(i) = dr2(0)
             SQLstr(i) = dr2(1)
             SQLstr2(i) = gNVL(dr2(2), "")
@@ -507,7 +522,7 @@ Public Class TeamMasterEdit
 ERRORHENDLING:
 
         cn.Close()
-        MsgBox(Err(), MsgBoxStyle.OkOnly)
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly)
         On Error GoTo 0
 
     End Sub
