@@ -1,5 +1,5 @@
 ' Stand-in for SQL Server's System.Data.SqlClient (SqlConnection, SqlCommand, SqlDataReader,
-' SqlDataAdapter and the parameter collection): no SQL Server runs here, so the work is handed on
+' SqlDataAdapter, SqlTransaction and the parameter collection): no SQL Server runs here, so the work is handed on
 ' to SQLite through Mono.Data.Sqlite. The connection string's AttachDbFilename names the database
 ' file, a SQLite file in the .mdf's role. The stand-in does the server's part for the T-SQL the
 ' program sends (see Translate) and SQL Server's implicit conversion of text written to int columns.
@@ -37,6 +37,31 @@ Namespace Global.System.Data.SqlClient
             If Inner IsNot Nothing Then Inner.Dispose()
             Inner = Nothing
         End Sub
+
+        Public Function BeginTransaction() As SqlTransaction
+            Return New SqlTransaction(Me, Inner.BeginTransaction())
+        End Function
+    End Class
+
+    ' Closing the connection before Commit rolls the work back, as on the server.
+    Public NotInheritable Class SqlTransaction
+        Private ReadOnly Inner As SqliteTransaction
+        Public Property Connection As SqlConnection
+
+        Friend Sub New(ByVal connection As SqlConnection, ByVal transaction As SqliteTransaction)
+            Me.Connection = connection
+            Inner = transaction
+        End Sub
+
+        Public Sub Commit()
+            Inner.Commit()
+            Connection = Nothing
+        End Sub
+
+        Public Sub Rollback()
+            Inner.Rollback()
+            Connection = Nothing
+        End Sub
     End Class
 
     Public NotInheritable Class SqlParameterCollection
@@ -60,11 +85,17 @@ Namespace Global.System.Data.SqlClient
 
         Public Property CommandText As String
         Public Property Connection As SqlConnection
+        Public Property Transaction As SqlTransaction
         Public ReadOnly Parameters As New SqlParameterCollection
 
         Public Sub New(ByVal cmdText As String, ByVal connection As SqlConnection)
             CommandText = cmdText
             Me.Connection = connection
+        End Sub
+
+        Public Sub New(ByVal cmdText As String, ByVal connection As SqlConnection, ByVal transaction As SqlTransaction)
+            Me.New(cmdText, connection)
+            Me.Transaction = transaction
         End Sub
 
         Friend Function Prepare() As SqliteCommand
@@ -122,8 +153,8 @@ Namespace Global.System.Data.SqlClient
 
         ' The server's part for the T-SQL the program sends: [dbo]. prefixes, CLUSTERED keys,
         ' WITH (...) index options and ON [PRIMARY] in CREATE TABLE, sysobjects/object_id look-ups,
-        ' GETDATE(), numbers written straight before AND/OR, and text columns compared without
-        ' regard to case.
+        ' GETDATE(), OUTPUT INSERTED (SQLite's RETURNING), numbers written straight before AND/OR,
+        ' and text columns compared without regard to case.
         Friend Shared Function Translate(ByVal sql As String) As String
             Dim s As String = Regex.Replace(sql, "\[dbo\]\.", "", RegexOptions.IgnoreCase)
             If Regex.IsMatch(s, "^\s*CREATE\s+TABLE", RegexOptions.IgnoreCase) Then
@@ -136,6 +167,7 @@ Namespace Global.System.Data.SqlClient
             s = Regex.Replace(s, "\bObjectProperty\s*\(\s*ID\s*,\s*'IsUserTable'\s*\)", "1", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\bobject_id\s*\(([^)]*)\)", "(SELECT name FROM sqlite_master WHERE type='table' AND name=$1 COLLATE NOCASE)", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\bGETDATE\s*\(\s*\)", "datetime('now','localtime')", RegexOptions.IgnoreCase)
+            s = Regex.Replace(s, "\bOUTPUT\s+INSERTED\.(\w+)\s+(VALUES\s*\(.*\))\s*$", "$2 RETURNING $1", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             s = Regex.Replace(s, "(?<![\w.])(\d+)(AND|OR)\b", "$1 $2", RegexOptions.IgnoreCase)
             Return s
         End Function

@@ -210,11 +210,20 @@ Public Class GameEntryTests
                                                                                   Gui.Click(s, "Button1_Click")
                                                                               End Sub)
                                                      d.BeginInvoke(Sub()                     'the nested dialog needs the next tick
-                                                                       Gui.Click(d, "FirstMan_Click")
-                                                                       Gui.Click(d, "Button2_Click")
+                                                                       Try
+                                                                           Gui.Click(d, "FirstMan_Click")
+                                                                           Dim slot = d.TextBox1.Text
+                                                                           d.TextBox1.Text = "x"           'refused, the dialog stays
+                                                                           Gui.Click(d, "Button2_Click")
+                                                                           d.TextBox1.Text = slot
+                                                                           Gui.Click(d, "Button2_Click")
+                                                                       Finally
+                                                                           If d.Visible Then d.Close()
+                                                                       End Try
                                                                    End Sub)
                                                  End Sub)
                     Gui.Click(f, "SakiShubiHen_Click")
+                    Assert.Equal("選手・守備に重複があります。", Gui.Messages.Last())
                     Assert.Equal("(代)RedUT", f.SakiLine_cmb.Items(1))
                 End Sub)
     End Sub
@@ -338,6 +347,17 @@ Public Class GameEntryTests
                     Assert.Equal({"0", "1", "1"}, {Cell(g, 10, 2), Cell(g, 10, 3), Cell(g, 10, 4)})
                     Assert.Equal({"", "Red4", "Red3"}, {f.Firstman_l.Text, f.Secondman_l.Text, f.Thirdman_l.Text})
                     Assert.Equal("1", f.OutCount.Text)
+                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DroppedThirdStrike_BatterReachesFirstAndForcesTheRunner()
+        Gui.Run(Sub()
+                    Dim f = NewGame()
+                    Play(f, "空振り", "振逃げ", "")                   'Red1 to first
+                    Assert.Equal({"Red1", "", ""}, {f.Firstman_l.Text, f.Secondman_l.Text, f.Thirdman_l.Text})
+                    Play(f, "空振り", "振逃げ", "")                   'Red2 to first, Red1 forced to second
+                    Assert.Equal({"Red2", "Red1", ""}, {f.Firstman_l.Text, f.Secondman_l.Text, f.Thirdman_l.Text})
                 End Sub)
     End Sub
 
