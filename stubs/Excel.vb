@@ -1,5 +1,5 @@
 ' Stand-in for Microsoft Excel's COM automation (Microsoft.Office.Interop.Excel), which is not
-' there under Mono: only the members StatsDisp.8.vb and NewCalculation.4.vb call. It keeps the
+' there under Mono: only the members StatsDisp.Excel.vb and NewCalculation.Ranking.vb call. It keeps the
 ' cells it is given; when the export lets go of its workbook (Marshal.ReleaseComObject below),
 ' each sheet is written as tab-separated text beside the program (Excel's part: showing the sheet).
 Imports System.IO

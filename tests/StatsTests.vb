@@ -3,7 +3,7 @@ Imports System.IO
 
 Public Class StatsTests
 
-    ' Two games saved the way InputData's save writes them (InputData.7.vb): play IDs from the next
+    ' Two games saved the way InputData's save writes them (InputData.ChangesAndSave.vb): play IDs from the next
     ' hundred block, numbers sent as Str() text, the schedule row with the first and last play ID.
     ' A play: team|batter|打種|結果|方向|盗塁|自死|打点|得点|二塁|三塁|守備
     Private Shared ReadOnly Game1 As String() = {
