@@ -169,7 +169,7 @@ Partial Public Class AutoCollection
 				ElseIf InStr(rTest(Ln), "picked off") <> 0 Then
 					PickOff(Ln)
 				ElseIf InStr(rTest(Ln), "fielder's indifference") <> 0 Then
-					Indifferenc(Ln)
+					Indifference(Ln)
 				ElseIf InStr(rTest(Ln), "wild pitch") <> 0 Then
 					WildPitch(Ln)
 				ElseIf InStr(rTest(Ln), "passed ball") <> 0 Then

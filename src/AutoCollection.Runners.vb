@@ -4,7 +4,7 @@ Partial Public Class AutoCollection
     Inherits System.Windows.Forms.Form
 
 
-    Private Function AnalyzeSeconSentence(ByVal Ln As Integer) As Boolean
+    Private Function AnalyzeSecondSentence(ByVal Ln As Integer) As Boolean
         Dim lnEnd As Integer
         Dim runnerId As Integer
         Dim found As Object
@@ -27,7 +27,7 @@ Partial Public Class AutoCollection
         Dim toBase As Integer
         Dim fromBase As Integer
 
-        AnalyzeSeconSentence = True
+        AnalyzeSecondSentence = True
         pStart = 1
         lnEnd = Len(rTest(Ln))
         ' The search starts at position 2. The result is False only when no comma follows. A
@@ -37,7 +37,7 @@ Partial Public Class AutoCollection
         If periodPos > 0 And pos1 > periodPos Then pos1 = periodPos
         If pos1 = 0 Then
             pos1 = lnEnd
-            AnalyzeSeconSentence = False
+            AnalyzeSecondSentence = False
         Else
             pStart = pos1
             found = False
@@ -303,7 +303,7 @@ ErrAction:
         MsgBox(Ln.ToString & "-" & rLnID(Ln) & "データに不備があります。")
     End Sub
 
-    Private Sub Indifferenc(ByVal Ln As Integer) '無差別死
+    Private Sub Indifference(ByVal Ln As Integer) '無差別死
         Dim c1 As Integer
         Dim i As Integer
         c1 = InStr(rTest(Ln), " on ")
@@ -483,7 +483,7 @@ ErrAction:
                     End If
                 End If
             End If
-            AnalyzeSeconSentence(Ln)
+            AnalyzeSecondSentence(Ln)
         End If
     End Sub
 

@@ -65,14 +65,14 @@ Partial Public Class AutoCollection
         NewGameID = CInt(Int(NewGameID / 100) * 100 + 100)
         yConnection.Close()
 
-        Dim ckkk As String
+        Dim saveStep As String
         Dim c As SqlCommand
 
         ' Only errors from here on reach Err1; a failure in the MAX query above is not handled
-        ' here. ckkk names the current stage so the error message shows where it stopped.
+        ' here. saveStep names the current stage so the error message shows where it stopped.
         On Error GoTo Err1
 
-        ckkk = "TourokuKakunin"
+        saveStep = "TourokuKakunin"
 
         ' TsukiHi must hold yyyymmdd; it is stored as yyyy/mm/dd.
         sY = Mid(TsukiHi.Text, 1, 4)
@@ -141,7 +141,7 @@ Partial Public Class AutoCollection
         yConnection.Open()
         tran = yConnection.BeginTransaction()
 
-        ckkk = "DataSave"
+        saveStep = "DataSave"
 
         ' Only the first DataCounts rows are saved. Column 0 must hold the play number
         ' 1..DataCounts, because it becomes the row's ID offset.
@@ -198,7 +198,7 @@ Partial Public Class AutoCollection
 
         Next i
 
-        ckkk = "DataIndex"
+        saveStep = "DataIndex"
 
         '試合日程シートの更新
         sUpdate = "INSERT INTO 試合日程"
@@ -253,7 +253,7 @@ Err1:
             tran.Rollback()
         End If
         yConnection.Close()
-        MsgBox(Err.Description & ckkk)
+        MsgBox(Err.Description & saveStep)
         On Error GoTo 0
 
     End Sub

@@ -154,32 +154,32 @@ Public Class DefensChange
         Me.Close()
     End Sub
     Private Function CheckInput() As Boolean
-        Dim serchA() As String
-        Dim serchB() As String
-        Dim serchC() As Integer
+        Dim positions() As String
+        Dim players() As String
+        Dim slots() As Integer
         Dim ret As Boolean = True
         Dim cnt1 As Integer
         Dim cnt2 As Integer
 
-        serchA = New String() {FirstCombo.Text, SecondCombo.Text, ThirdCombo.Text, ShortCombo.Text, LeftCombo.Text, CenterCombo.Text, RightCombo.Text, CatcherCombo.Text, DHCombo.Text, PitcherCombo.Text}
-        serchB = New String() {FirstMan.Text, SecondMan.Text, ThirdMan.Text, ShortMan.Text, LeftMan.Text, CenterMan.Text, RightMan.Text, CatcherMan.Text, DHMan.Text, PitcherMan.Text}
-        ' Indexes 8 and 9 here come from TextBox9 and TextBox10, while serchA and serchB hold DH
+        positions = New String() {FirstCombo.Text, SecondCombo.Text, ThirdCombo.Text, ShortCombo.Text, LeftCombo.Text, CenterCombo.Text, RightCombo.Text, CatcherCombo.Text, DHCombo.Text, PitcherCombo.Text}
+        players = New String() {FirstMan.Text, SecondMan.Text, ThirdMan.Text, ShortMan.Text, LeftMan.Text, CenterMan.Text, RightMan.Text, CatcherMan.Text, DHMan.Text, PitcherMan.Text}
+        ' Indexes 8 and 9 here come from TextBox9 and TextBox10, while positions and players hold DH
         ' at 8 and pitcher at 9. A blank slot gets 99 or 98, which differ from each other and from
         ' 0 to 8, so a blank never counts as a duplicate. Slot text that is not a number from 1
         ' to 9 fails the check.
-        serchC = New Integer() {SlotIndex(TextBox1.Text), SlotIndex(TextBox2.Text), SlotIndex(TextBox3.Text), SlotIndex(TextBox4.Text), SlotIndex(TextBox5.Text), SlotIndex(TextBox6.Text), SlotIndex(TextBox7.Text), SlotIndex(TextBox8.Text), 99, 98}
+        slots = New Integer() {SlotIndex(TextBox1.Text), SlotIndex(TextBox2.Text), SlotIndex(TextBox3.Text), SlotIndex(TextBox4.Text), SlotIndex(TextBox5.Text), SlotIndex(TextBox6.Text), SlotIndex(TextBox7.Text), SlotIndex(TextBox8.Text), 99, 98}
         If TextBox9.Text = "" Then
-            serchC(8) = 99
+            slots(8) = 99
         Else
-            serchC(8) = SlotIndex(TextBox9.Text)
+            slots(8) = SlotIndex(TextBox9.Text)
         End If
         If TextBox10.Text = "" Then
-            serchC(9) = 98
+            slots(9) = 98
         Else
-            serchC(9) = SlotIndex(TextBox10.Text)
+            slots(9) = SlotIndex(TextBox10.Text)
         End If
         For cnt1 = 0 To 9
-            If serchC(cnt1) < 0 Then
+            If slots(cnt1) < 0 Then
                 ret = False
             End If
         Next
@@ -187,11 +187,11 @@ Public Class DefensChange
         For cnt1 = 0 To 8
             For cnt2 = cnt1 + 1 To 9
                 ' Any shared position, name or slot across two rows fails the check.
-                If serchA(cnt1) = serchA(cnt2) Or serchB(cnt1) = serchB(cnt2) Or serchC(cnt1) = serchC(cnt2) Then
+                If positions(cnt1) = positions(cnt2) Or players(cnt1) = players(cnt2) Or slots(cnt1) = slots(cnt2) Then
                     ' Only the first row of the pair is tested for 投手. PitcherCombo is row 9,
                     ' which is never cnt1, so this exemption only applies when an earlier row is
                     ' set to 投手.
-                    If serchA(cnt1) <> "投手" Then
+                    If positions(cnt1) <> "投手" Then
                         ret = False
                         ' This leaves only the inner loop, but ret stays False, so the result is
                         ' the same.

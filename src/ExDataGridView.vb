@@ -118,7 +118,7 @@ Public Class ExDataGridView
 
 
     '上段ヘッダー
-    Private Sub aaExDataGridView_v6_HedPaint() Handles Me.HedPaint
+    Private Sub ExDataGridView_HedPaint() Handles Me.HedPaint
         '上段ヘッダードッキング有無処理
         Dim flg As Integer = 0
         ' Only a value above 1 counts as a join; a value of 1 paints the same as an unjoined

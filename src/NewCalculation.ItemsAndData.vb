@@ -494,7 +494,7 @@ Partial Public Class NewCalculation
         Dim sqlCmd As SqlClient.SqlCommand
         Dim MyConnection As SqlClient.SqlConnection
         Dim MyReader1 As SqlClient.SqlDataReader
-        Dim MySQLConcection As String
+        Dim MyConnectionString As String
         Dim dasuucntFlag As Integer
         Dim i As Integer
         Dim Km() As String
@@ -504,8 +504,8 @@ Partial Public Class NewCalculation
 
         '現在の登録人数(0Start)を求める
         SQL = "SELECT * FROM 成績集計マスタ"
-        MySQLConcection = gConnection
-        MyConnection = New SqlClient.SqlConnection(MySQLConcection)
+        MyConnectionString = gConnection
+        MyConnection = New SqlClient.SqlConnection(MyConnectionString)
         Try
         sqlCmd = New SqlClient.SqlCommand(SQL, MyConnection)
         MyConnection.Open()
@@ -629,7 +629,7 @@ Partial Public Class NewCalculation
         On Error GoTo ErrorHandler
         Dim MyConnection As SqlClient.SqlConnection
         Dim sqlCmd As SqlClient.SqlCommand
-        Dim MySQLConcection As String
+        Dim MyConnectionString As String
         Dim SQL As String
         Dim MyReader As SqlClient.SqlDataReader
         Dim I As Integer
@@ -637,8 +637,8 @@ Partial Public Class NewCalculation
         Dim tmp As Integer
 
 
-        MySQLConcection = gConnection
-        MyConnection = New SqlClient.SqlConnection(MySQLConcection)
+        MyConnectionString = gConnection
+        MyConnection = New SqlClient.SqlConnection(MyConnectionString)
         SQL = "SELECT * FROM  打撃傾向集計"
         MyConnection.Open()
         sqlCmd = New SqlClient.SqlCommand(SQL, MyConnection)
@@ -694,7 +694,7 @@ ErrorHandler:
         Dim sqlCmd As SqlClient.SqlCommand
         Dim MyConnection As SqlClient.SqlConnection
         Dim MyReader As SqlClient.SqlDataReader
-        Dim MySQLConcection As String
+        Dim MyConnectionString As String
         Dim SQL As String
 
         SQL = ""

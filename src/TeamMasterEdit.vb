@@ -322,7 +322,7 @@ Public Class TeamMasterEdit
 
         buf2 = gConnection
         ' Checking the input happens before this point, so only database errors reach the handler.
-        On Error GoTo ERRORHENDLING
+        On Error GoTo ERRORHANDLING
 
         cn = New SqlConnection(buf2)
         cm1 = New SqlCommand(buf, cn)
@@ -519,7 +519,7 @@ Public Class TeamMasterEdit
         Me.Close()
 
         Return
-ERRORHENDLING:
+ERRORHANDLING:
 
         cn.Close()
         MsgBox(Err.Description, MsgBoxStyle.OkOnly)
