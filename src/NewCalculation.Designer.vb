@@ -222,7 +222,7 @@ Partial Class NewCalculation
         Me.RadioButton34.Location = New System.Drawing.Point(270, 158)
         Me.RadioButton34.Name = "RadioButton34"
         Me.RadioButton34.Size = New System.Drawing.Size(84, 16)
-        Me.RadioButton34.TabIndex = MaxRadio
+        Me.RadioButton34.TabIndex = 36
         Me.RadioButton34.TabStop = True
         Me.RadioButton34.Text = "左ﾌﾗｲ(FKL)"
         Me.RadioButton34.UseVisualStyleBackColor = True
@@ -910,7 +910,7 @@ Partial Class NewCalculation
         Me.Panel7.Controls.Add(Me.Label13)
         Me.Panel7.Location = New System.Drawing.Point(250, 477)
         Me.Panel7.Name = "Panel7"
-        Me.Panel7.Size = New System.Drawing.Size(355, MaxRadio)
+        Me.Panel7.Size = New System.Drawing.Size(355, 36)
         Me.Panel7.TabIndex = 18
         '
         'Ope2_cmb
