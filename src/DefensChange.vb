@@ -33,38 +33,38 @@ Public Class DefensChange
         FirstCombo.Text = "１塁"
         ' The box shows the 1-based slot. For example, a match in row 2 shows 3, and no match
         ' shows 0.
-        TextBox1.Text = CInt(DajunSearch(DefensMan.First) + 1)
+        TextBox1.Text = DajunSearch(DefensMan.First) + 1
         SecondMan.Text = DefensMan.Second
         SecondCombo.Text = "２塁"
-        TextBox2.Text = CInt(DajunSearch(DefensMan.Second) + 1)
+        TextBox2.Text = DajunSearch(DefensMan.Second) + 1
         ThirdMan.Text = DefensMan.Third
         ThirdCombo.Text = "３塁"
-        TextBox3.Text = CInt(DajunSearch(DefensMan.Third) + 1)
+        TextBox3.Text = DajunSearch(DefensMan.Third) + 1
         ShortMan.Text = DefensMan.ShortStop
         ShortCombo.Text = "遊撃"
-        TextBox4.Text = CInt(DajunSearch(DefensMan.ShortStop) + 1)
+        TextBox4.Text = DajunSearch(DefensMan.ShortStop) + 1
         LeftMan.Text = DefensMan.Left
         LeftCombo.Text = "左翼"
-        TextBox5.Text = CInt(DajunSearch(DefensMan.Left) + 1)
+        TextBox5.Text = DajunSearch(DefensMan.Left) + 1
         CenterMan.Text = DefensMan.Center
         CenterCombo.Text = "中堅"
-        TextBox6.Text = CInt(DajunSearch(DefensMan.Center) + 1)
+        TextBox6.Text = DajunSearch(DefensMan.Center) + 1
         RightMan.Text = DefensMan.Right
         RightCombo.Text = "右翼"
-        TextBox7.Text = CInt(DajunSearch(DefensMan.Right) + 1)
+        TextBox7.Text = DajunSearch(DefensMan.Right) + 1
         CatcherMan.Text = DefensMan.Catcher
         CatcherCombo.Text = "捕手"
-        TextBox8.Text = CInt(DajunSearch(DefensMan.Catcher) + 1)
+        TextBox8.Text = DajunSearch(DefensMan.Catcher) + 1
         DHMan.Text = DefensMan.DeHitter
         DHCombo.Text = "指名"
         ' DH and pitcher may not bat, so their box stays empty when no row matches.
         If DajunSearch(DefensMan.DeHitter) >= 0 Then
-            TextBox10.Text = CInt(DajunSearch(DefensMan.DeHitter) + 1)
+            TextBox10.Text = DajunSearch(DefensMan.DeHitter) + 1
         End If
         PitcherMan.Text = DefensMan.Pitcher
         PitcherCombo.Text = "投手"
         If DajunSearch(DefensMan.Pitcher) >= 0 Then
-            TextBox9.Text = CInt(DajunSearch(DefensMan.Pitcher) + 1)
+            TextBox9.Text = DajunSearch(DefensMan.Pitcher) + 1
         End If
         ' The slot boxes start locked. A name click unlocks only that row's box, so a slot can
         ' change only for a substituted row.
