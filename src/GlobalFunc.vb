@@ -622,7 +622,7 @@ gInstr_OUT:
             If i = 0 Then
                 Exit While
             End If
-            wOffset = i + 1
+            wOffset = i
             wCount = wCount + 1
         End While
 

@@ -586,7 +586,6 @@ Partial Public Class NewCalculation
             Km2(Turn) = MyReader1.Item(1)
             Turn = Turn + 1
         End While
-        MyConnection.Close()
         ' This passes the last used index, not a count, and it is -1 when the schedule is empty.
         tenNum = Turn - 1
         GameCountSum(Km, Km2, tenNum)

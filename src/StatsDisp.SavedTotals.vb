@@ -376,13 +376,11 @@ SaveError:
             R_AB(k) = dR.Item(27)
             L_AB(k) = dR.Item(28)
         Loop
-        dR.Close()
-        cnn.Close()
         ' Set only when every row was read; any error jumps past it and leaves the flag False,
         ' which blocks CalculatedData2_Save.
         Data3LoadSumi = True
 
-' Reached both after success and after an error; closing again after success is harmless.
+' Reached both after success and after an error, so the reader and connection are closed here once.
 LoadError:
         If dR IsNot Nothing Then dR.Close()
         If cnn IsNot Nothing Then cnn.Close()

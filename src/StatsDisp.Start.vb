@@ -223,7 +223,6 @@ Partial Public Class StatsDisp
             SumDate = drIndex(1)
         End While
         drIndex.Close()
-        cn.Close()
         Finally
             cn.Close()
         End Try
