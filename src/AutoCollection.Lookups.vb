@@ -280,7 +280,7 @@ Partial Public Class AutoCollection
             For jCount = 0 To 80
                 If wName(jCount) = "" Then Exit For
                 Point = InStr(wName(jCount), " ")
-                iFnm = Mid(wName(jCount), 1, Point - 1)
+                iFnm = Mid(wName(jCount), 1, Math.Max(Point - 1, 0))
                 iLnm = Mid(wName(jCount), Point + 1, Len(wName(jCount)) - Point)
                 If InStr(iFnm, wFNm) And InStr(iLnm, wLNm) Then
                     ' The batter text is replaced with the roster's full spelling so that later
@@ -331,7 +331,7 @@ Partial Public Class AutoCollection
             For jCount = 0 To 80
                 If wName(jCount) = "" Then Exit For
                 Point = InStr(wName(jCount), " ")
-                iFnm = Mid(wName(jCount), 1, Point - 1)
+                iFnm = Mid(wName(jCount), 1, Math.Max(Point - 1, 0))
                 iLnm = Mid(wName(jCount), Point + 1, Len(wName(jCount)) - Point)
                 If InStr(iFnm, wFNm) And InStr(iLnm, wLNm) Then
                     Batter(iCount) = wName(jCount)
@@ -529,10 +529,11 @@ Partial Public Class AutoCollection
                     Nergy = NextPoint(1, rTest(kCount))
                     PNo = BaseNoSearch(Mid(rTest(kCount), 1, Nergy))
                     Select Case PNo
-                        Case 3
-                            Nirui(id) = 0
                         '三塁へ
                         Case 2
+                            Nirui(id) = 0
+                        '二塁へ
+                        Case 1
                             Ichirui(id) = 0
                     End Select
                     Exit For

@@ -547,10 +547,12 @@ Partial Public Class AutoCollection
             '(2) 後攻輪番表(裏のとき)
             For dajunNo = 0 To 8
                 For j = 0 To atoBatIndex(dajunNo)
-                    If InStr(atoName, atoLine(dajunNo, j)) <> 0 Then
-                        abatter = atoLine(dajunNo, j)
-                        defs = atoDefs(dajunNo, j)
-                        Return abatter
+                    If atoLine(dajunNo, j) <> "" Then
+                        If InStr(atoName, atoLine(dajunNo, j)) <> 0 Then
+                            abatter = atoLine(dajunNo, j)
+                            defs = atoDefs(dajunNo, j)
+                            Return abatter
+                        End If
                     End If
                 Next
             Next
@@ -559,14 +561,14 @@ Partial Public Class AutoCollection
     End Function
     ''' <summary>
     ''' Rows Num to 8 take the row above, copied bottom-up so each row is read before it is
-    ''' overwritten. Num must be 1 to 8, since row Num-1 is read. With Num=3, rows 8..3 take rows
-    ''' 7..2, rows 2 and 3 end up alike, and tIndex(2) becomes 0.
+    ''' overwritten. Row Num-1 is read, so Num 0 (slot 1) shifts as Num 1 does. With Num=3, rows
+    ''' 8..3 take rows 7..2, rows 2 and 3 end up alike, and tIndex(2) becomes 0.
     ''' </summary>
     Private Sub NormalizeLine(ByRef tLine(,) As String, ByRef tIndex() As Integer, ByVal Num As Integer)
         ' When slot 9's first entry is filled the lineup is full, and nothing shifts.
         If tLine(8, 0) <> "" Then Exit Sub
 
-        For j As Integer = 8 To Num Step -1
+        For j As Integer = 8 To Math.Max(Num, 1) Step -1
             For k As Integer = 0 To 15
                 tLine(j, k) = tLine(j - 1, k)
             Next

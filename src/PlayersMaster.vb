@@ -160,6 +160,8 @@ Public Class PlayersMaster
             BelogTeam2(I) = CStr(gNVL(GetData(9), ""))   '所属球団２
             BelogTeam3(I) = CStr(gNVL(GetData(10), ""))   '所属球団３
             DataGridView1.Item(11, I).Value = gNVL(GetData(12), "")  '生年月日
+            ' Mono's Focus is True during Load, so the writes above flagged the row; it is unchanged.
+            DataGridView1.Item(12, I).Value = 0
             I = I + 1
         Loop
         SysConnection.Close()
@@ -352,6 +354,7 @@ CatchErr:
                             ' Batters must also belong to the same team as the result row; the
                             ' pitcher pass has no team check.
                             If WkTeam = BelogTeam(J) Then
+                                If I > UBound(NameKetsu) Then ReDim Preserve NameKetsu(I * 2), NameKetsu2(I * 2)
                                 If ShortName(J) = "" Then
                                     DataGridView1.Item(2, J).Value = WkBatter
                                     DataGridView1.Item(12, J).Value = 1
@@ -577,7 +580,7 @@ CatchErr:
             Exit Sub
         End If
 
-        RowIndex = DataGridView1.CurrentRow.Index
+        RowIndex = e.RowIndex
 
         ' Added and deleted rows keep their flag. Otherwise the row becomes 1, or 0 when its full
         ' name is empty, since Button2 does not write such rows.

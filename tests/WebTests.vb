@@ -255,11 +255,13 @@ Public Class WebTests
     Public Sub AutoCollectionReadsADoublePlayAndWarnsOfABatterOnNoRoster()
         Dim pages = GamePages()
         pages("/mlb/playbyplay?gameId=1") = pages("/mlb/playbyplay?gameId=1").Replace("Otis Orr fouled out to catcher.", "Otis Orr grounded into double play, second to shortstop to first, Ned Nash out at second.")
+        ' Boston's box score lacks its first two hitters
+        pages("/mlb/boxscore?gameId=1") = BoxScore(Boston.Skip(2).ToArray(), "9 3 3 3 1 2 5", Yankees, "8 0 2 0 1 2 7", {"Sam Stone", "Carl Pitts"})
         Dim site = Serve(pages)
         Try
             Gui.Run(Sub()
                         Dim db = TestDb.Fresh()
-                        Roster(db, "BOSMaster", Boston)
+                        Roster(db, "BOSMaster", {"Ichiro RF"}.Concat(Boston).ToArray()) 'a roster name without a space
                         Roster(db, "NYYMaster", Yankees.Take(8).ToArray()) 'Rob Reed is on neither roster
                         Dim f As New AutoCollection
                         f.Show()
@@ -269,6 +271,8 @@ Public Class WebTests
                         Gui.MsgAnswer = DialogResult.No
                         Gui.Click(f, "Button4_Click")
                         Dim g = f.DataGridView2
+                        ' the second batter, in no lineup, takes slot 1 after the first
+                        Assert.Equal("1|Ben Brown", g(3, 1).Value & "|" & g(4, 1).Value)
                         Dim dp = Enumerable.Range(0, g.Rows.Count).First(Function(i) CStr(g(4, i).Value) = "Otis Orr")
                         Assert.Equal("ゴロ|併殺|２ｎｄ", String.Join("|", g(5, dp).Value, g(6, dp).Value, g(7, dp).Value))
                         Assert.Contains(Gui.Messages, Function(m) m.Contains("未整備"))
